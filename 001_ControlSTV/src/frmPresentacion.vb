@@ -1,0 +1,17 @@
+Imports System.Reflection
+
+Public Class frmPresentacion
+
+    Private Sub frmPresentacion_Load(sender As Object, e As EventArgs) Handles Me.Load
+
+        Dim aNombre As AssemblyName
+        Dim dptoEnt As Assembly
+
+        dptoEnt = Assembly.GetEntryAssembly()
+        aNombre = dptoEnt.GetName
+        Dim v As System.Version = aNombre.Version
+
+        ' Shows the version of the running executable, e.g. 1.2.0.0.
+        lblVersion.Text = v.ToString
+    End Sub
+End Class
