@@ -74,7 +74,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' The channel is read from nudChannel at the moment of the write. The same slider
             ' therefore writes to whichever channel is currently selected.
-            etapa.Amp_Gain_Input_linear(CByte(nudChannel.Value)) = CShort(tkbGainLinearInput1.Value)
+            etapa.set_Amp_Gain_Input_linear(CByte(nudChannel.Value), CShort(tkbGainLinearInput1.Value))
             tmrRefresco.Start()
         End If
 
@@ -84,7 +84,7 @@ Partial Public Class Form1
         If Automatico = True Then
             tmrRefresco.Stop()
             ' The priority gains take no channel index and apply regardless of nudChannel.
-            etapa.Amp_Gain_Input_Linear_Prio = CShort(tkbGainLinearInputPrio.Value)
+            etapa.set_Amp_Gain_Input_Linear_Prio(CShort(tkbGainLinearInputPrio.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -94,7 +94,7 @@ Partial Public Class Form1
         If Automatico = True Then
             tmrRefresco.Stop()
             ' True selects the input gain; the output slider passes False to the same property.
-            etapa.Amp_Gain(CByte(nudChannel.Value), True) = CSByte(tkbGainInput1.Value)
+            etapa.set_Amp_Gain(CByte(nudChannel.Value), True, CSByte(tkbGainInput1.Value))
             tmrRefresco.Start()
         End If
 
@@ -105,7 +105,7 @@ Partial Public Class Form1
 
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Gain(CByte(nudChannel.Value), False) = CSByte(tkbGainOutput1.Value)
+            etapa.set_Amp_Gain(CByte(nudChannel.Value), False, CSByte(tkbGainOutput1.Value))
             tmrRefresco.Start()
         End If
 
@@ -119,7 +119,7 @@ Partial Public Class Form1
             ' of the other four. CSByte throws OverflowException outside -128 to 127, and CUShort
             ' throws outside 0 to 65535. The control ranges must stay inside these, or the handler
             ' throws after the timer has been stopped.
-            etapa.Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value)) = CSByte(tkbEqInputGain1.Value)
+            etapa.set_Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value), CSByte(tkbEqInputGain1.Value))
             tmrRefresco.Start()
         End If
 
@@ -129,7 +129,7 @@ Partial Public Class Form1
     Private Sub nudEqInputFreq1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudEqInputFreq1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value)) = CSByte(tkbEqInputGain1.Value)
+            etapa.set_Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value), CSByte(tkbEqInputGain1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -137,7 +137,7 @@ Partial Public Class Form1
     Private Sub nudEqInputQ_Slope1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudEqInputQ_Slope1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value)) = CSByte(tkbEqInputGain1.Value)
+            etapa.set_Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value), CSByte(tkbEqInputGain1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -147,7 +147,7 @@ Partial Public Class Form1
 
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value)) = CSByte(tkbEqInputGain1.Value)
+            etapa.set_Amp_Equalizer(CByte(nudChannel.Value), CByte(nudEqInputBand1.Value), CSByte(nudEqInputBoost1.Value), CUShort(nudEqInputFreq1.Value), CUShort(nudEqInputQ_Slope1.Value), CSByte(tkbEqInputGain1.Value))
             tmrRefresco.Start()
         End If
 
@@ -163,7 +163,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' CBool maps 0 to False and any nonzero value to True. For example, an up-down set to
             ' 2 still just enables the equaliser.
-            etapa.Amp_Enable_Equalizer(CByte(nudChannel.Value)) = CBool(nudEqInputEnable1.Value)
+            etapa.set_Amp_Enable_Equalizer(CByte(nudChannel.Value), CBool(nudEqInputEnable1.Value))
             tmrRefresco.Start()
         End If
 
@@ -172,7 +172,7 @@ Partial Public Class Form1
     Private Sub nudEnableLoudNess1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudEnableLoudNess1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Enable_Loudness(CByte(nudChannel.Value)) = CBool(nudEnableLoudNess1.Value)
+            etapa.set_Amp_Enable_Loudness(CByte(nudChannel.Value), CBool(nudEnableLoudNess1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' The limiter mode is written without a channel index, unlike the other limiter
             ' settings, so it applies whatever channel is selected.
-            etapa.Mode_Limiter_STV = CByte(nudEnableLimiter1.Value)
+            etapa.set_Mode_Limiter_STV(CByte(nudEnableLimiter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -190,7 +190,7 @@ Partial Public Class Form1
     Private Sub nudEnableFilter1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudEnableFilter1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Enable_Filter(CByte(nudChannel.Value)) = CBool(nudEnableFilter1.Value)
+            etapa.set_Amp_Enable_Filter(CByte(nudChannel.Value), CBool(nudEnableFilter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -198,7 +198,7 @@ Partial Public Class Form1
     Private Sub nudEnableTone1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudEnableTone1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Enable_Tone(CByte(nudChannel.Value)) = CBool(nudEnableTone1.Value)
+            etapa.set_Amp_Enable_Tone(CByte(nudChannel.Value), CBool(nudEnableTone1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -208,7 +208,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' The time constant is sent as an unsigned 16-bit value, while decay is a byte (0 to
             ' 255) and threshold a signed byte (-128 to 127).
-            etapa.Amp_TC_Limiter(CByte(nudChannel.Value)) = CUShort(nudTCLimiter1.Value)
+            etapa.set_Amp_TC_Limiter(CByte(nudChannel.Value), CUShort(nudTCLimiter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class Form1
     Private Sub nudDecayLimiter1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudDecayLimiter1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Decay_Limiter(CByte(nudChannel.Value)) = CByte(nudDecayLimiter1.Value)
+            etapa.set_Amp_Decay_Limiter(CByte(nudChannel.Value), CByte(nudDecayLimiter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -224,7 +224,7 @@ Partial Public Class Form1
     Private Sub nudThresHoldLimiter1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudThresHoldLimiter1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Threshold_Limiter(CByte(nudChannel.Value)) = CSByte(nudThresHoldLimiter1.Value)
+            etapa.set_Amp_Threshold_Limiter(CByte(nudChannel.Value), CSByte(nudThresHoldLimiter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -236,7 +236,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' The filter frequency and gain are always sent as a pair. The frequency handler and
             ' the gain slider both write the same two values.
-            etapa.Amp_Filter(CByte(nudChannel.Value), CUShort(nudFreqFilter1.Value)) = CSByte(tkbGainFilter1.Value)
+            etapa.set_Amp_Filter(CByte(nudChannel.Value), CUShort(nudFreqFilter1.Value), CSByte(tkbGainFilter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -244,7 +244,7 @@ Partial Public Class Form1
         Me.lblGainFilter1.Text = tkbGainFilter1.Value
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Filter(CByte(nudChannel.Value), CUShort(nudFreqFilter1.Value)) = CSByte(tkbGainFilter1.Value)
+            etapa.set_Amp_Filter(CByte(nudChannel.Value), CUShort(nudFreqFilter1.Value), CSByte(tkbGainFilter1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -252,7 +252,7 @@ Partial Public Class Form1
     Private Sub nudFreqTone1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudFreqTone1.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Frec_Tone(CByte(nudChannel.Value)) = CUShort(nudFreqTone1.Value)
+            etapa.set_Amp_Frec_Tone(CByte(nudChannel.Value), CUShort(nudFreqTone1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -261,7 +261,7 @@ Partial Public Class Form1
         Me.lblGainTone1.Text = tkbGainTone1.Value
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Gain_Tone(CByte(nudChannel.Value)) = CSByte(tkbGainTone1.Value)
+            etapa.set_Amp_Gain_Tone(CByte(nudChannel.Value), CSByte(tkbGainTone1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -272,7 +272,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' The DC offset is a signed 16-bit value (-32768 to 32767), wider than the signed-byte
             ' gains.
-            etapa.Amp_DC(CByte(nudChannel.Value)) = CShort(tkbDC1.Value)
+            etapa.set_Amp_DC(CByte(nudChannel.Value), CShort(tkbDC1.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -286,7 +286,7 @@ Partial Public Class Form1
         Me.lblGainInputPrio.Text = tkbGainInputPrio.Value
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Gain_Prio = CSByte(tkbGainInputPrio.Value)
+            etapa.set_Amp_Gain_Prio(CSByte(tkbGainInputPrio.Value))
             tmrRefresco.Start()
         End If
 
@@ -297,7 +297,7 @@ Partial Public Class Form1
             tmrRefresco.Stop()
             ' The priority filter has no channel argument. Boost, frequency, Q/slope and gain are
             ' resent together whenever any one of them changes.
-            etapa.Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value)) = CSByte(tkbFilterPrioGain.Value)
+            etapa.set_Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value), CSByte(tkbFilterPrioGain.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -305,7 +305,7 @@ Partial Public Class Form1
     Private Sub nudFilterPrioFreq_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudFilterPrioFreq.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value)) = CSByte(tkbFilterPrioGain.Value)
+            etapa.set_Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value), CSByte(tkbFilterPrioGain.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -313,7 +313,7 @@ Partial Public Class Form1
     Private Sub nudFilterPrioQ_Slope_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudFilterPrioQ_Slope.ValueChanged
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value)) = CSByte(tkbFilterPrioGain.Value)
+            etapa.set_Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value), CSByte(tkbFilterPrioGain.Value))
             tmrRefresco.Start()
         End If
     End Sub
@@ -322,7 +322,7 @@ Partial Public Class Form1
         Me.lblFilterPrioGain.Text = tkbFilterPrioGain.Value
         If Automatico = True Then
             tmrRefresco.Stop()
-            etapa.Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value)) = CSByte(tkbFilterPrioGain.Value)
+            etapa.set_Amp_Filter_Prio(CSByte(nudFilterPrioBoost.Value), CUShort(nudFilterPrioFreq.Value), CUShort(nudFilterPrioQ_Slope.Value), CSByte(tkbFilterPrioGain.Value))
             tmrRefresco.Start()
         End If
     End Sub

@@ -194,7 +194,7 @@ Partial Public Class Form1
         lblTempAmbiente.Text = etapa.Info.modAmp(index_modAmp).tempAmb
         lbltempplaca.Text = etapa.Info.modAmp(index_modAmp).Canal(canalseleccionado).Temp.tempPlaca
 
-        txtLog.Text = etapa.STV_Log
+        txtLog.Text = etapa.get_STV_Log()
         ' This runs last so that user changes are sent again only after every control has been
         ' refreshed.
         Automatico = True

@@ -262,7 +262,7 @@ Partial Public Class frmControlSTV
             Dim dispositivo As STV_DLL.STV = equipos(fila.Cells(0).Value).equipo
             ' A reset is sent only when both the asynchronous and synchronous connections report
             ' connected.
-            If dispositivo.Asinc_Connect And dispositivo.Sinc_Connect Then dispositivo.Software_Reset()
+            If dispositivo.Asinc_Connect And dispositivo.Sinc_Connect Then dispositivo.set_Software_Reset()
             dispositivo = Nothing
         Next
         reanudarTimers()

@@ -338,7 +338,7 @@ Partial Public Class frmControlSTV
                     End If
 
                     If tbcSTV.SelectedTab Is tbcSTVlogs Then
-                        tbxLogLog.Text = stvActiva.equipo.STV_Log
+                        tbxLogLog.Text = stvActiva.equipo.get_STV_Log()
                         ' The list is rebuilt only when the counts differ. A change that keeps the
                         ' same number of entries does not show here.
                         If lstIncidencias.Items.Count <> stvActiva.incidencias.Items.Count Then

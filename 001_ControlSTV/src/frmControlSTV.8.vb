@@ -31,7 +31,7 @@ Partial Public Class frmControlSTV
                 stvFirmActualizar.ip = r.Cells(0).Value
                 stvFirmActualizar.ver = r.Cells(2).Value
                 equiposActualizarFirm.Add(stvFirmActualizar, stvFirmActualizar.ip)
-                CType(equipos(stvFirmActualizar.ip), sEquipo).equipo.Refresco = False
+                CType(equipos(stvFirmActualizar.ip), sEquipo).equipo.set_Refresco(False)
             Next
 
             cargaFirmware = New frmBootLoader(equiposActualizarFirm)
@@ -40,7 +40,7 @@ Partial Public Class frmControlSTV
             Me.Visible = True
 
             For Each r In dgvEquipos.Rows
-                CType(equipos(r.Cells(0).Value), sEquipo).equipo.Refresco = True
+                CType(equipos(r.Cells(0).Value), sEquipo).equipo.set_Refresco(True)
             Next
 
             equiposActualizarFirm.Clear()
@@ -160,28 +160,28 @@ Partial Public Class frmControlSTV
 
             With stvActiva.equipo
                 'cargo valores contenidos en el preset
-                .Power_On = info.Power_On
+                .set_Power_On(info.Power_On)
 
                 If info.num_canales = 2 Then
                     If info.pot_canal = 2 Then
-                        .Model_STV = 1
+                        .set_Model_STV(1)
                     ElseIf info.pot_canal = 4 Then
-                        .Model_STV = 2
+                        .set_Model_STV(2)
                     ElseIf info.pot_canal = 8 Then
-                        .Model_STV = 3
+                        .set_Model_STV(3)
                     End If
                 ElseIf info.num_canales = 4 Then
                     If info.pot_canal = 2 Then
-                        .Model_STV = 4
+                        .set_Model_STV(4)
                     ElseIf info.pot_canal = 4 Then
-                        .Model_STV = 5
+                        .set_Model_STV(5)
                     End If
                 End If
 
-                .Enable_CM2 = info.hay_CobraNet
-                .Amp_Mode_Enable_CobraNet_Prio = info.Prioridad_CobraNet_Habilitada
-                .Amp_Mode_Audio_Input = info.Entrada_Digital
-                .Enable_EtherNet = info.hay_EtherNet
+                .set_Enable_CM2(info.hay_CobraNet)
+                .set_Amp_Mode_Enable_CobraNet_Prio(info.Prioridad_CobraNet_Habilitada)
+                .set_Amp_Mode_Audio_Input(info.Entrada_Digital)
+                .set_Enable_EtherNet(info.hay_EtherNet)
 
                 Dim ut As New System.Text.UTF8Encoding
                 Dim byt As Byte
@@ -203,38 +203,38 @@ Partial Public Class frmControlSTV
                     End If
                     indcanal = indcanal - 1
 
-                    .Amp_Gain(canal, True) = info.modAmp(indmodAmp).Canal(indcanal).GainInput
-                    .Amp_Gain_Input_linear(canal) = info.modAmp(indmodAmp).Canal(indcanal).GainLinearInput
-                    .Amp_Gain(canal, False) = info.modAmp(indmodAmp).Canal(indcanal).GainOutput
-                    .Amp_Enable_Limiter(canal) = info.modAmp(indmodAmp).Canal(indcanal).EnableLimiter
+                    .set_Amp_Gain(canal, True, info.modAmp(indmodAmp).Canal(indcanal).GainInput)
+                    .set_Amp_Gain_Input_linear(canal, info.modAmp(indmodAmp).Canal(indcanal).GainLinearInput)
+                    .set_Amp_Gain(canal, False, info.modAmp(indmodAmp).Canal(indcanal).GainOutput)
+                    .set_Amp_Enable_Limiter(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableLimiter)
 
-                    .Mode_Limiter_STV = info.modAmp(indmodAmp).Canal(indcanal).Limitador_Modo
-                    .Amp_Decay_Limiter(canal) = info.modAmp(indmodAmp).Canal(indcanal).DecayLimiter
-                    .Amp_TC_Limiter(canal) = info.modAmp(indmodAmp).Canal(indcanal).TCLimiter
-                    .Amp_Threshold_Limiter(canal) = info.modAmp(indmodAmp).Canal(indcanal).ThresHoldLimiter
+                    .set_Mode_Limiter_STV(info.modAmp(indmodAmp).Canal(indcanal).Limitador_Modo)
+                    .set_Amp_Decay_Limiter(canal, info.modAmp(indmodAmp).Canal(indcanal).DecayLimiter)
+                    .set_Amp_TC_Limiter(canal, info.modAmp(indmodAmp).Canal(indcanal).TCLimiter)
+                    .set_Amp_Threshold_Limiter(canal, info.modAmp(indmodAmp).Canal(indcanal).ThresHoldLimiter)
 
-                    .Amp_Enable_Filter(canal) = info.modAmp(indmodAmp).Canal(indcanal).EnableFilter
-                    .Amp_Filter(canal, info.modAmp(indmodAmp).Canal(indcanal).FrecFilter) = _
-                                         info.modAmp(indmodAmp).Canal(indcanal).GainFilter
+                    .set_Amp_Enable_Filter(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableFilter)
+                    .set_Amp_Filter(canal, info.modAmp(indmodAmp).Canal(indcanal).FrecFilter, _
+                                         info.modAmp(indmodAmp).Canal(indcanal).GainFilter)
 
-                    .Amp_Enable_Tone(canal) = info.modAmp(indmodAmp).Canal(indcanal).EnableTone
-                    .Amp_Frec_Tone(canal) = info.modAmp(indmodAmp).Canal(indcanal).FreqTone
-                    .Amp_Gain_Tone(canal) = info.modAmp(indmodAmp).Canal(indcanal).GainTone
+                    .set_Amp_Enable_Tone(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableTone)
+                    .set_Amp_Frec_Tone(canal, info.modAmp(indmodAmp).Canal(indcanal).FreqTone)
+                    .set_Amp_Gain_Tone(canal, info.modAmp(indmodAmp).Canal(indcanal).GainTone)
 
-                    .Amp_DC(canal) = info.modAmp(indmodAmp).Canal(indcanal).DC
-                    .Amp_Enable_Equalizer(canal) = info.modAmp(indmodAmp).Canal(indcanal).EnableEq
+                    .set_Amp_DC(canal, info.modAmp(indmodAmp).Canal(indcanal).DC)
+                    .set_Amp_Enable_Equalizer(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableEq)
 
                     For indice = 0 To 6
                         Thread.Sleep(TMR_CON)
-                        .Amp_Equalizer(canal, indice + 1, info.modAmp(indmodAmp).Canal(indcanal).BoostEq(indice), _
+                        .set_Amp_Equalizer(canal, indice + 1, info.modAmp(indmodAmp).Canal(indcanal).BoostEq(indice), _
                                                           info.modAmp(indmodAmp).Canal(indcanal).FreqEq(indice), _
-                                                          info.modAmp(indmodAmp).Canal(indcanal).Q_SlopeEq(indice)) = _
-                                                          info.modAmp(indmodAmp).Canal(indcanal).GainEq(indice)
+                                                          info.modAmp(indmodAmp).Canal(indcanal).Q_SlopeEq(indice), _
+                                                          info.modAmp(indmodAmp).Canal(indcanal).GainEq(indice))
                     Next
 
-                    .Amp_Mute_Ch(canal) = CBool(info.modAmp(indmodAmp).Canal(indcanal).Mute)
+                    .set_Amp_Mute_Ch(canal, CBool(info.modAmp(indmodAmp).Canal(indcanal).Mute))
 
-                    .Amp_Enable_Loudness(canal) = info.modAmp(indmodAmp).Canal(indcanal).EnableLoudNess
+                    .set_Amp_Enable_Loudness(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableLoudNess)
 
                     Thread.Sleep(TMR_CON)
                     byt = 0
@@ -243,7 +243,7 @@ Partial Public Class frmControlSTV
                     End While
 
                     strMensaje = ut.GetString(info.modAmp(indmodAmp).Canal(indcanal).Nombre_Fuente_Cobranet, 0, byt)
-                    .CobraNet_Nombre_Fuente(canal) = strMensaje
+                    .set_CobraNet_Nombre_Fuente(canal, strMensaje)
 
                     Thread.Sleep(TMR_CON)
                     byt = 0
@@ -252,23 +252,23 @@ Partial Public Class frmControlSTV
                     End While
 
                     strMensaje = ut.GetString(info.modAmp(indmodAmp).Canal(indcanal).Nombre_Zona_Cobranet, 0, byt)
-                    .CobraNet_Nombre_Zona(canal) = strMensaje
+                    .set_CobraNet_Nombre_Zona(canal, strMensaje)
 
                 Next
 
                 ut = Nothing
 
-                .Amp_Mode_Active_Prio = info.Prioridad_Modo_Presencia
+                .set_Amp_Mode_Active_Prio(info.Prioridad_Modo_Presencia)
 
-                .Amp_Gain_Input_Linear_Prio = info.modAmp(0).Prio.GainLinearInputPrio
-                .Amp_Gain_Prio = info.modAmp(0).Prio.GainPrio
+                .set_Amp_Gain_Input_Linear_Prio(info.modAmp(0).Prio.GainLinearInputPrio)
+                .set_Amp_Gain_Prio(info.modAmp(0).Prio.GainPrio)
 
-                .Amp_Filter_Prio(info.modAmp(0).Prio.BoostFilterPrio, _
+                .set_Amp_Filter_Prio(info.modAmp(0).Prio.BoostFilterPrio, _
                                  info.modAmp(0).Prio.FrecFilterPrio, _
-                                 info.modAmp(0).Prio.Q_SlopeFilterPrio) = _
-                                 info.modAmp(0).Prio.GainFilterPrio
-                .Amp_ThresHold_Active_Prio = info.Prioridad_Umbral_activacion
-                .Amp_Level_Active_Prio = info.Prioridad_Activacion_5V
+                                 info.modAmp(0).Prio.Q_SlopeFilterPrio, _
+                                 info.modAmp(0).Prio.GainFilterPrio)
+                .set_Amp_ThresHold_Active_Prio(info.Prioridad_Umbral_activacion)
+                .set_Amp_Level_Active_Prio(info.Prioridad_Activacion_5V)
 
             End With
 
@@ -462,7 +462,7 @@ Partial Public Class frmControlSTV
                                          ByVal e As System.EventArgs) Handles rbPowerOn.CheckedChanged
         If Automatico Then
             detenerTimers()
-            stvActiva.equipo.Power_On = rbPowerOn.Checked
+            stvActiva.equipo.set_Power_On(rbPowerOn.Checked)
             reanudarTimers()
         End If
     End Sub
@@ -472,11 +472,11 @@ Partial Public Class frmControlSTV
             detenerTimers()
             If rbDigital.Checked Then
                 If chkCobraNet.Checked Then
-                    stvActiva.equipo.Amp_Mode_Audio_Input = rbDigital.Checked
+                    stvActiva.equipo.set_Amp_Mode_Audio_Input(rbDigital.Checked)
                 End If
             Else
-                stvActiva.equipo.Amp_Mode_Enable_CobraNet_Prio = False
-                stvActiva.equipo.Amp_Mode_Audio_Input = rbDigital.Checked
+                stvActiva.equipo.set_Amp_Mode_Enable_CobraNet_Prio(False)
+                stvActiva.equipo.set_Amp_Mode_Audio_Input(rbDigital.Checked)
             End If
 
             reanudarTimers()

@@ -130,7 +130,7 @@ Partial Public Class frmSensadoFuente
                     If eq.equipo.Asinc_Connect And eq.equipo.Sinc_Connect Then
                         STV_Conectados(idx) = True
                         lineas = 10
-                        eq.equipo.Sensado_Fuente = True
+                        eq.equipo.set_Sensado_Fuente(True)
                         Activado = True
                         Application.DoEvents()
                     End If

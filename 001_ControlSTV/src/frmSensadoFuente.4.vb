@@ -53,7 +53,7 @@ Partial Public Class frmSensadoFuente
         Dim STV As frmControlSTV.sEquipo
         For Each STV In equipos
             ipAddress = STV.ip.Split(".")(3)
-            If STV_Conectados.Item(ipAddress) Then
+            If STV_Conectados(ipAddress) Then
 
                 ' OO_Documents is keyed by the full address, and the readings land on whichever
                 ' sheet is active in that document.

@@ -41,51 +41,51 @@ Partial Public Class frmSensadoModulos2
          End If
          ' An unchanged NewSense means no new sample, so no row is written. Working is cleared
          ' here because this path returns early.
-         If Info.modAmp(NumMod).NewSense = Ant_Sensado Then
+         If STV.Info.modAmp(NumMod).NewSense = Ant_Sensado Then
             Working = False
             Exit Sub
          End If
 
          ' One counter serves both modules, so switching module compares against the other
          ' module's last value.
-         Ant_Sensado = Info.modAmp(NumMod).NewSense
+         Ant_Sensado = STV.Info.modAmp(NumMod).NewSense
 
-         tension(0) = Info.modAmp(NumMod).Canal(0).Sense.tensionRamaPositiva
-         tensionN(0) = Info.modAmp(NumMod).Canal(0).Sense.tensionRamaNegativa
-         corriente(0) = Info.modAmp(NumMod).Canal(0).Sense.corrienteRamaPositiva
-         corrienteN(0) = Info.modAmp(NumMod).Canal(0).Sense.corrienteRamaNegativa
+         tension(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.tensionRamaPositiva
+         tensionN(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.tensionRamaNegativa
+         corriente(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.corrienteRamaPositiva
+         corrienteN(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.corrienteRamaNegativa
 
-         tension(1) = Info.modAmp(NumMod).Canal(1).Sense.tensionRamaPositiva
-         tensionN(1) = Info.modAmp(NumMod).Canal(1).Sense.tensionRamaNegativa
-         corriente(1) = Info.modAmp(NumMod).Canal(1).Sense.corrienteRamaPositiva
-         corrienteN(1) = Info.modAmp(NumMod).Canal(1).Sense.corrienteRamaNegativa
+         tension(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.tensionRamaPositiva
+         tensionN(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.tensionRamaNegativa
+         corriente(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.corrienteRamaPositiva
+         corrienteN(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.corrienteRamaNegativa
 
-         vpp(0) = Info.modAmp(NumMod).Canal(0).Sense.tensionVpp
-         vpp(1) = Info.modAmp(NumMod).Canal(1).Sense.tensionVpp
-         ipp(0) = Info.modAmp(NumMod).Canal(0).Sense.corrienteVpp
-         ipp(1) = Info.modAmp(NumMod).Canal(1).Sense.corrienteVpp
+         vpp(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.tensionVpp
+         vpp(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.tensionVpp
+         ipp(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.corrienteVpp
+         ipp(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.corrienteVpp
 
-         clipP(0) = Info.modAmp(NumMod).Canal(0).Sense.clipRamaPositiva
-         clipN(0) = Info.modAmp(NumMod).Canal(0).Sense.clipRamaNegativa
+         clipP(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.clipRamaPositiva
+         clipN(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.clipRamaNegativa
 
-         clipP(1) = Info.modAmp(NumMod).Canal(1).Sense.clipRamaPositiva
-         clipN(1) = Info.modAmp(NumMod).Canal(1).Sense.clipRamaNegativa
+         clipP(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.clipRamaPositiva
+         clipN(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.clipRamaNegativa
 
-         dc(0) = Info.modAmp(NumMod).Canal(0).Sense.dc
-         dc(1) = Info.modAmp(NumMod).Canal(1).Sense.dc
+         dc(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.dc
+         dc(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.dc
 
-         vumetroRMS(0) = Info.modAmp(NumMod).Canal(0).Sense.vumetroEntradaRMS
-         vumetroRMS(1) = Info.modAmp(NumMod).Canal(1).Sense.vumetroEntradaRMS
-         vumetroPEAK(0) = Info.modAmp(NumMod).Canal(0).Sense.vumetroEntradaPEAK
-         vumetroPEAK(1) = Info.modAmp(NumMod).Canal(1).Sense.vumetroEntradaPEAK
+         vumetroRMS(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.vumetroEntradaRMS
+         vumetroRMS(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.vumetroEntradaRMS
+         vumetroPEAK(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.vumetroEntradaPEAK
+         vumetroPEAK(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.vumetroEntradaPEAK
 
-         vumetroSalidaRMS(0) = Info.modAmp(NumMod).Canal(0).Sense.vumetroSalidaRMS
-         vumetroSalidaRMS(1) = Info.modAmp(NumMod).Canal(1).Sense.vumetroSalidaRMS
-         vumetroSalidaPEAK(0) = Info.modAmp(NumMod).Canal(0).Sense.vumetroSalidaPEAK
-         vumetroSalidaPEAK(1) = Info.modAmp(NumMod).Canal(1).Sense.vumetroSalidaPEAK
+         vumetroSalidaRMS(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.vumetroSalidaRMS
+         vumetroSalidaRMS(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.vumetroSalidaRMS
+         vumetroSalidaPEAK(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.vumetroSalidaPEAK
+         vumetroSalidaPEAK(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.vumetroSalidaPEAK
 
-         Vrms(0) = Info.modAmp(NumMod).Canal(0).Sense.tensionRMSdB
-         Vrms(1) = Info.modAmp(NumMod).Canal(1).Sense.tensionRMSdB
+         Vrms(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.tensionRMSdB
+         Vrms(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.tensionRMSdB
 
          ' The active sheet is fetched on every tick, so rows go to whichever sheet is active at
          ' that moment.

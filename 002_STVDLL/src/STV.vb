@@ -87,6 +87,28 @@ Imports System.Text
         Dim DelayArranque As Byte 'Delay arranque fuente alimentación
     End Structure
 
+    ''' <summary>Bits of sSTV_ModAmp.stateInfo: a module's errors and the state of its two channels.</summary>
+    <Flags()> Public Enum bMSstatus As UInt32
+        bMSerrWritePresetEeprom = &H1
+        bMSwriteAdauError = &H2
+        bMSrunAdauError = &H4
+        bMSpresetAdauError = &H8
+        bMSeepromError = &H10
+        bMSmpcFail = &H20
+        bMSprotecC1 = &H40
+        bMSprotecC2 = &H80
+        bMStestGainC1 = &H100
+        bMStestGainC2 = &H200
+        bMStestSymC1 = &H400
+        bMStestSymC2 = &H800
+        bMStestDerivC1 = &H1000
+        bMStestDerivC2 = &H2000
+        bMSclipC1 = &H4000
+        bMSclipC2 = &H8000
+        bMSerrSweepC1 = &H10000
+        bMSerrSweepC2 = &H20000
+    End Enum
+
     ' http://msdn.microsoft.com/en-us/library/3s8zf6ad%28v=vs.80%29.aspx
     <Serializable()> Public Structure sSTV_ModAmp
         Dim Canal() As sSTV_CANAL
@@ -1947,7 +1969,7 @@ Imports System.Text
 
 #Region "Eventos Timer"
 
-    Private Sub OnTimedEvent_tmrTimeOut()
+    Private Sub OnTimedEvent_tmrTimeOut(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
         On Error Resume Next
         ' System.Timers.Timer raises Elapsed on pool threads, so ticks can overlap. This flag
         ' makes an overlapping tick return at once, and the other timer handlers use the same
@@ -1984,7 +2006,7 @@ Imports System.Text
     ''' rate is set by the round trip of the single in-flight command, because coalescing keeps at
     ''' most one of each queued.
     ''' </summary>
-    Private Sub OnTimedEvent_tmrRefresco()
+    Private Sub OnTimedEvent_tmrRefresco(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
         On Error Resume Next
         Static FlagTimer As Boolean = False
 
@@ -2001,7 +2023,7 @@ Imports System.Text
         FlagTimer = False
     End Sub
 
-    Private Sub OnTimedEvent_tmrCheckPortAsinc()
+    Private Sub OnTimedEvent_tmrCheckPortAsinc(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
         On Error Resume Next
         Static FlagTimer As Boolean = False
 
@@ -2024,7 +2046,7 @@ Imports System.Text
     ''' One-shot, because it stops itself. A valid sync reply stops it first and keeps Sinc_Connect
     ''' true.
     ''' </summary>
-    Private Sub OnTimedEvent_tmrInfoDesconexion()
+    Private Sub OnTimedEvent_tmrInfoDesconexion(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
         On Error Resume Next
         Static DesconectFlagTimer As Boolean = False
 
@@ -2038,7 +2060,7 @@ Imports System.Text
         DesconectFlagTimer = False
     End Sub
 
-    Private Sub OnTimedEvent_tmrInfoDesconexionAsinc()
+    Private Sub OnTimedEvent_tmrInfoDesconexionAsinc(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
         On Error Resume Next
         Static DesconectFlagTimer As Boolean = False
 

@@ -1,0 +1,202 @@
+'
+' The program's own IP-address control: four octet fields A to D (ibxIP1 and ibxIP2 of
+' frmControlSTV). Each field keeps its value within its minimum and maximum (a NumericUpDown
+' clamps the value when either bound moves) and raises its rangeXChanged event on each change.
+'
+Namespace Global.ipTextbox
+
+    Public Class ipTextBox
+        Inherits UserControl
+
+        Private ReadOnly Octeto(3) As NumericUpDown
+
+        Public Sub New()
+            For i As Integer = 3 To 0 Step -1
+                Octeto(i) = New NumericUpDown With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left, .TextAlign = HorizontalAlignment.Right}
+                AddHandler Octeto(i).ValueChanged, AddressOf Octeto_ValueChanged
+                AddHandler Octeto(i).KeyUp, AddressOf Octeto_KeyUp
+                Controls.Add(Octeto(i))
+            Next
+        End Sub
+
+        ''' <summary>The address as "a.b.c.d", read from and written to the four fields.</summary>
+        Public Property IPaddress() As String
+            Get
+                Return String.Join(".", Octeto.Select(Function(o) o.Value.ToString()))
+            End Get
+            Set(ByVal value As String)
+                Dim partes() As String = value.Split("."c)
+                For i As Integer = 0 To Math.Min(3, partes.Length - 1)
+                    Octeto(i).Value = Math.Min(Math.Max(CInt(partes(i)), Octeto(i).Minimum), Octeto(i).Maximum)
+                Next
+            End Set
+        End Property
+
+        Private Sub Octeto_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+            Select Case Array.IndexOf(Octeto, sender)
+                Case 0 : RaiseEvent rangeAChanged()
+                Case 1 : RaiseEvent rangeBChanged()
+                Case 2 : RaiseEvent rangeCChanged()
+                Case 3 : RaiseEvent rangeDChanged()
+            End Select
+        End Sub
+
+        Private Sub Octeto_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+            OnKeyUp(e)
+        End Sub
+
+        Public Event rangeAChanged()
+
+        Public Property rangeAEnabled() As Boolean
+            Get
+                Return Octeto(0).Enabled
+            End Get
+            Set(ByVal value As Boolean)
+                Octeto(0).Enabled = value
+            End Set
+        End Property
+
+        Public Property rangeAMininum() As Integer
+            Get
+                Return Octeto(0).Minimum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(0).Minimum = value
+            End Set
+        End Property
+
+        Public Property rangeAMaximun() As Integer
+            Get
+                Return Octeto(0).Maximum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(0).Maximum = value
+            End Set
+        End Property
+
+        Public Property RangeAValue() As Integer
+            Get
+                Return Octeto(0).Value
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(0).Value = Math.Min(Math.Max(value, Octeto(0).Minimum), Octeto(0).Maximum)
+            End Set
+        End Property
+
+        Public Event rangeBChanged()
+
+        Public Property rangeBEnabled() As Boolean
+            Get
+                Return Octeto(1).Enabled
+            End Get
+            Set(ByVal value As Boolean)
+                Octeto(1).Enabled = value
+            End Set
+        End Property
+
+        Public Property rangeBMininum() As Integer
+            Get
+                Return Octeto(1).Minimum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(1).Minimum = value
+            End Set
+        End Property
+
+        Public Property rangeBMaximun() As Integer
+            Get
+                Return Octeto(1).Maximum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(1).Maximum = value
+            End Set
+        End Property
+
+        Public Property RangeBValue() As Integer
+            Get
+                Return Octeto(1).Value
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(1).Value = Math.Min(Math.Max(value, Octeto(1).Minimum), Octeto(1).Maximum)
+            End Set
+        End Property
+
+        Public Event rangeCChanged()
+
+        Public Property rangeCEnabled() As Boolean
+            Get
+                Return Octeto(2).Enabled
+            End Get
+            Set(ByVal value As Boolean)
+                Octeto(2).Enabled = value
+            End Set
+        End Property
+
+        Public Property rangeCMininum() As Integer
+            Get
+                Return Octeto(2).Minimum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(2).Minimum = value
+            End Set
+        End Property
+
+        Public Property rangeCMaximun() As Integer
+            Get
+                Return Octeto(2).Maximum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(2).Maximum = value
+            End Set
+        End Property
+
+        Public Property RangeCValue() As Integer
+            Get
+                Return Octeto(2).Value
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(2).Value = Math.Min(Math.Max(value, Octeto(2).Minimum), Octeto(2).Maximum)
+            End Set
+        End Property
+
+        Public Event rangeDChanged()
+
+        Public Property rangeDEnabled() As Boolean
+            Get
+                Return Octeto(3).Enabled
+            End Get
+            Set(ByVal value As Boolean)
+                Octeto(3).Enabled = value
+            End Set
+        End Property
+
+        Public Property rangeDMininum() As Integer
+            Get
+                Return Octeto(3).Minimum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(3).Minimum = value
+            End Set
+        End Property
+
+        Public Property rangeDMaximun() As Integer
+            Get
+                Return Octeto(3).Maximum
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(3).Maximum = value
+            End Set
+        End Property
+
+        Public Property RangeDValue() As Integer
+            Get
+                Return Octeto(3).Value
+            End Get
+            Set(ByVal value As Integer)
+                Octeto(3).Value = Math.Min(Math.Max(value, Octeto(3).Minimum), Octeto(3).Maximum)
+            End Set
+        End Property
+
+    End Class
+
+End Namespace
