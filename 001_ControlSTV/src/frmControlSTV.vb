@@ -229,10 +229,9 @@ Partial Public Class frmControlSTV
 
 #Region "Variables"
     ''' <summary>
-    ''' Microsoft.VisualBasic.Collection indexes from 1, not 0. This field is Nothing until an
-    ''' instance is assigned.
+    ''' Microsoft.VisualBasic.Collection indexes from 1, not 0.
     ''' </summary>
-    Private equipos As Collection
+    Private equipos As New Collection
     'Vúmetros
     Private vumGradiente As System.Drawing.Drawing2D.LinearGradientBrush
     ''' <summary>
@@ -274,7 +273,7 @@ Partial Public Class frmControlSTV
     ''' ResourceManager.GetString returns Nothing for a key that is not in the resources, rather
     ''' than raising an error.
     ''' </summary>
-    Private rm As System.Resources.ResourceManager
+    Private rm As New System.Resources.ResourceManager("ControlSTV.Textos", GetType(frmControlSTV).Assembly)
 
 
 #End Region
