@@ -363,8 +363,9 @@ Imports System.Text
 
     ' call Dispose when we are done using the object.
     Public Sub Dispose()
-        ' Aborts the sender thread and stops every timer before closing the sockets, then disposes
-        ' the timers. Sockets, timers, queue, semaphore and thread are set to Nothing, so Connect
+        ' Stops every timer before closing the sockets, then disposes the timers. The sender thread
+        ' is not aborted (Thread.Abort can crash Mono): it leaves its loop once the queue is Nothing.
+        ' Sockets, timers, queue, semaphore and thread are set to Nothing, so Connect
         ' creates them again.
         On Error Resume Next
         'Poner todo a null
@@ -372,9 +373,6 @@ Imports System.Text
         STV_CONECTADO = False
         Erase STV_STRING_ERR
 
-        If Not Hebra Is Nothing Then
-            Hebra.Abort()
-        End If
         If Not tmrRefresco Is Nothing Then
             tmrRefresco.Stop()
         End If
@@ -2760,8 +2758,8 @@ Imports System.Text
 
 
     ''' <summary>
-    ''' Sender thread. It loops until Dispose aborts it. Any other exception is swallowed so that
-    ''' one failing send does not stop the queue.
+    ''' Sender thread. It loops until Dispose sets the queue to Nothing. Any exception is swallowed so
+    ''' that one failing send does not stop the queue.
     ''' </summary>
     Private Sub Main()
         'Inicialización
@@ -2771,7 +2769,7 @@ Imports System.Text
         Static FlagFinishThread As Boolean = False
 
         'La hebra hay que acabarla
-        While Not FlagFinishThread
+        While Not FlagFinishThread And list_Command_STV IsNot Nothing
 
             'Enviar comando
             Try
@@ -2779,7 +2777,7 @@ Imports System.Text
                 send_Command_STV()
 
             Catch ex As Threading.ThreadAbortException
-                ' The abort is the only way out of the loop.
+                ' An abort from outside also ends the loop.
                 FlagFinishThread = True
             Catch ex As Exception
                 'Si es un procesamiento que falla, squé hacemos?,  nada se sigue la hebra       
