@@ -12,7 +12,7 @@ Namespace Global.ipTextbox
 
         Public Sub New()
             For i As Integer = 3 To 0 Step -1
-                Octeto(i) = New NumericUpDown With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left, .TextAlign = HorizontalAlignment.Right}
+                Octeto(i) = New NumericUpDown With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left}
                 AddHandler Octeto(i).ValueChanged, AddressOf Octeto_ValueChanged
                 AddHandler Octeto(i).KeyUp, AddressOf Octeto_KeyUp
                 Controls.Add(Octeto(i))
