@@ -2771,7 +2771,9 @@ Imports System.Text
         Static FlagFinishThread As Boolean = False
 
         'La hebra hay que acabarla
-        While Not FlagFinishThread
+        ' Dispose aborts the thread and then empties the queue. Mono lets the On Error Resume Next
+        ' of send_Command_STV swallow the abort, so the emptied queue ends the loop too.
+        While Not FlagFinishThread AndAlso Not list_Command_STV Is Nothing
 
             'Enviar comando
             Try
@@ -2779,7 +2781,6 @@ Imports System.Text
                 send_Command_STV()
 
             Catch ex As Threading.ThreadAbortException
-                ' The abort is the only way out of the loop.
                 FlagFinishThread = True
             Catch ex As Exception
                 'Si es un procesamiento que falla, squé hacemos?,  nada se sigue la hebra       
