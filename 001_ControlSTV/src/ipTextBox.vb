@@ -22,7 +22,7 @@ Namespace Global.ipTextbox
         ''' <summary>The address as "a.b.c.d", read from and written to the four fields.</summary>
         Public Property IPaddress() As String
             Get
-                Return String.Join(".", Octeto.Select(Function(o) o.Value.ToString()))
+                Return String.Join(".", Enumerable.Range(0, 4).Select(Function(i) Valor(i).ToString()))
             End Get
             Set(ByVal value As String)
                 Dim partes() As String = value.Split("."c)
@@ -31,6 +31,16 @@ Namespace Global.ipTextbox
                 Next
             End Set
         End Property
+
+        ''' <summary>
+        ''' The field's value, taking first what has been typed into it: Mono's NumericUpDown keeps
+        ''' typed text out of Value until the field validates.
+        ''' </summary>
+        Private Function Valor(ByVal i As Integer) As Integer
+            Dim tecleado As Integer
+            If Integer.TryParse(Octeto(i).Text, tecleado) Then Octeto(i).Value = Math.Min(Math.Max(tecleado, Octeto(i).Minimum), Octeto(i).Maximum)
+            Return Octeto(i).Value
+        End Function
 
         Private Sub Octeto_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
             Select Case Array.IndexOf(Octeto, sender)
@@ -76,7 +86,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeAValue() As Integer
             Get
-                Return Octeto(0).Value
+                Return Valor(0)
             End Get
             Set(ByVal value As Integer)
                 Octeto(0).Value = Math.Min(Math.Max(value, Octeto(0).Minimum), Octeto(0).Maximum)
@@ -114,7 +124,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeBValue() As Integer
             Get
-                Return Octeto(1).Value
+                Return Valor(1)
             End Get
             Set(ByVal value As Integer)
                 Octeto(1).Value = Math.Min(Math.Max(value, Octeto(1).Minimum), Octeto(1).Maximum)
@@ -152,7 +162,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeCValue() As Integer
             Get
-                Return Octeto(2).Value
+                Return Valor(2)
             End Get
             Set(ByVal value As Integer)
                 Octeto(2).Value = Math.Min(Math.Max(value, Octeto(2).Minimum), Octeto(2).Maximum)
@@ -190,7 +200,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeDValue() As Integer
             Get
-                Return Octeto(3).Value
+                Return Valor(3)
             End Get
             Set(ByVal value As Integer)
                 Octeto(3).Value = Math.Min(Math.Max(value, Octeto(3).Minimum), Octeto(3).Maximum)
