@@ -34,11 +34,12 @@ Namespace Global.ipTextbox
 
         ''' <summary>
         ''' The field's value, taking first what has been typed into it: Mono's NumericUpDown keeps
-        ''' typed text out of Value until the field validates.
+        ''' typed text out of Value until the field validates. Before the field is shown its text is
+        ''' not yet its value.
         ''' </summary>
         Private Function Valor(ByVal i As Integer) As Integer
             Dim tecleado As Integer
-            If Integer.TryParse(Octeto(i).Text, tecleado) Then Octeto(i).Value = Math.Min(Math.Max(tecleado, Octeto(i).Minimum), Octeto(i).Maximum)
+            If Octeto(i).IsHandleCreated AndAlso Integer.TryParse(Octeto(i).Text, tecleado) Then Octeto(i).Value = Math.Min(Math.Max(tecleado, Octeto(i).Minimum), Octeto(i).Maximum)
             Return Octeto(i).Value
         End Function
 
