@@ -8,11 +8,11 @@ Namespace Global.ipTextbox
     Public Class ipTextBox
         Inherits UserControl
 
-        Private ReadOnly Octeto(3) As NumericUpDown
+        Private ReadOnly Octeto(3) As Campo
 
         Public Sub New()
             For i As Integer = 3 To 0 Step -1
-                Octeto(i) = New NumericUpDown With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left}
+                Octeto(i) = New Campo With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left}
                 AddHandler Octeto(i).ValueChanged, AddressOf Octeto_ValueChanged
                 AddHandler Octeto(i).KeyUp, AddressOf Octeto_KeyUp
                 Controls.Add(Octeto(i))
@@ -34,14 +34,20 @@ Namespace Global.ipTextbox
 
         ''' <summary>
         ''' The field's value, taking first what has been typed into it: Mono's NumericUpDown keeps
-        ''' typed text out of Value until the field validates. Before the field is shown its text is
-        ''' not yet its value.
+        ''' typed text out of Value until the field validates.
         ''' </summary>
         Private Function Valor(ByVal i As Integer) As Integer
-            Dim tecleado As Integer
-            If Octeto(i).IsHandleCreated AndAlso Integer.TryParse(Octeto(i).Text, tecleado) Then Octeto(i).Value = Math.Min(Math.Max(tecleado, Octeto(i).Minimum), Octeto(i).Maximum)
+            Octeto(i).Confirma()
             Return Octeto(i).Value
         End Function
+
+        Private Class Campo
+            Inherits NumericUpDown
+
+            Public Sub Confirma()
+                If UserEdit Then ValidateEditText()
+            End Sub
+        End Class
 
         Private Sub Octeto_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
             Select Case Array.IndexOf(Octeto, sender)

@@ -24,7 +24,7 @@ Public Module Entorno
             Me.IP = ip
             Dim inicio As New ProcessStartInfo("mono", "AmplifierStandIn.exe " & ip & " " & String.Join(" ", opciones)) With {
                 .UseShellExecute = False, .RedirectStandardOutput = True,
-                .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+                .WorkingDirectory = Path.GetDirectoryName(GetType(Amplificador).Assembly.Location)}
             proceso = Process.Start(inicio)
             AddHandler proceso.OutputDataReceived, Sub(s, e)
                                                        If e.Data IsNot Nothing Then SyncLock Salida : Salida.Add(e.Data) : End SyncLock
