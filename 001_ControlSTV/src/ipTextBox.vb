@@ -8,11 +8,11 @@ Namespace Global.ipTextbox
     Public Class ipTextBox
         Inherits UserControl
 
-        Private ReadOnly Octeto(3) As NumericUpDown
+        Private ReadOnly Octeto(3) As Campo
 
         Public Sub New()
             For i As Integer = 3 To 0 Step -1
-                Octeto(i) = New NumericUpDown With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left, .TextAlign = HorizontalAlignment.Right}
+                Octeto(i) = New Campo With {.Maximum = 255, .Width = 42, .Dock = DockStyle.Left}
                 AddHandler Octeto(i).ValueChanged, AddressOf Octeto_ValueChanged
                 AddHandler Octeto(i).KeyUp, AddressOf Octeto_KeyUp
                 Controls.Add(Octeto(i))
@@ -22,7 +22,7 @@ Namespace Global.ipTextbox
         ''' <summary>The address as "a.b.c.d", read from and written to the four fields.</summary>
         Public Property IPaddress() As String
             Get
-                Return String.Join(".", Octeto.Select(Function(o) o.Value.ToString()))
+                Return String.Join(".", Enumerable.Range(0, 4).Select(Function(i) Valor(i).ToString()))
             End Get
             Set(ByVal value As String)
                 Dim partes() As String = value.Split("."c)
@@ -31,6 +31,23 @@ Namespace Global.ipTextbox
                 Next
             End Set
         End Property
+
+        ''' <summary>
+        ''' The field's value, taking first what has been typed into it: Mono's NumericUpDown keeps
+        ''' typed text out of Value until the field validates.
+        ''' </summary>
+        Private Function Valor(ByVal i As Integer) As Integer
+            Octeto(i).Confirma()
+            Return Octeto(i).Value
+        End Function
+
+        Private Class Campo
+            Inherits NumericUpDown
+
+            Public Sub Confirma()
+                If UserEdit Then ValidateEditText()
+            End Sub
+        End Class
 
         Private Sub Octeto_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
             Select Case Array.IndexOf(Octeto, sender)
@@ -76,7 +93,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeAValue() As Integer
             Get
-                Return Octeto(0).Value
+                Return Valor(0)
             End Get
             Set(ByVal value As Integer)
                 Octeto(0).Value = Math.Min(Math.Max(value, Octeto(0).Minimum), Octeto(0).Maximum)
@@ -114,7 +131,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeBValue() As Integer
             Get
-                Return Octeto(1).Value
+                Return Valor(1)
             End Get
             Set(ByVal value As Integer)
                 Octeto(1).Value = Math.Min(Math.Max(value, Octeto(1).Minimum), Octeto(1).Maximum)
@@ -152,7 +169,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeCValue() As Integer
             Get
-                Return Octeto(2).Value
+                Return Valor(2)
             End Get
             Set(ByVal value As Integer)
                 Octeto(2).Value = Math.Min(Math.Max(value, Octeto(2).Minimum), Octeto(2).Maximum)
@@ -190,7 +207,7 @@ Namespace Global.ipTextbox
 
         Public Property RangeDValue() As Integer
             Get
-                Return Octeto(3).Value
+                Return Valor(3)
             End Get
             Set(ByVal value As Integer)
                 Octeto(3).Value = Math.Min(Math.Max(value, Octeto(3).Minimum), Octeto(3).Maximum)

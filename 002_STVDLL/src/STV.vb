@@ -2769,7 +2769,9 @@ Imports System.Text
         Static FlagFinishThread As Boolean = False
 
         'La hebra hay que acabarla
-        While Not FlagFinishThread And list_Command_STV IsNot Nothing
+        ' Dispose empties the queue, and that ends the loop. Dispose does not abort the thread:
+        ' Thread.Abort could crash Mono inside the On Error Resume Next of send_Command_STV.
+        While Not FlagFinishThread AndAlso Not list_Command_STV Is Nothing
 
             'Enviar comando
             Try
@@ -2777,7 +2779,6 @@ Imports System.Text
                 send_Command_STV()
 
             Catch ex As Threading.ThreadAbortException
-                ' An abort from outside also ends the loop.
                 FlagFinishThread = True
             Catch ex As Exception
                 'Si es un procesamiento que falla, squé hacemos?,  nada se sigue la hebra       

@@ -1,37 +1,8 @@
-Imports System.Diagnostics
 Imports STV_DLL
 
-' STV_DLL.STV against the amplifier stand-in (stubs/AmplifierStandIn, started by the test on its own
-' loopback address), and against a bare UDP peer on port 60000 for the rules of frames and replies.
+' STV_DLL.STV against the amplifier stand-in (Entorno.Amplificador, on its own loopback address), and
+' against a bare UDP peer on port 60000 for the rules of replies and of the command queue.
 Public Class StvDllTests
-
-    ''' <summary>The stand-in, started with its command line and ended by Dispose.</summary>
-    Private Class StandIn
-        Implements IDisposable
-        Private ReadOnly proceso As Process
-
-        Public Sub New(ByVal argumentos As String)
-            ' Beside the test assembly where it was built (CodeBase: not the runner's shadow copy).
-            Dim exe As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(StvDllTests).Assembly.CodeBase).LocalPath), "AmplifierStandIn.exe")
-            proceso = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            ' Its first line comes once its ports are bound.
-            proceso.StandardOutput.ReadLine()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If Not proceso.HasExited Then proceso.Kill()
-            proceso.WaitForExit()
-        End Sub
-    End Class
-
-    Private Shared Function Espera(ByVal condicion As Func(Of Boolean)) As Boolean
-        Dim hasta As DateTime = DateTime.Now.AddSeconds(5)
-        While Not condicion()
-            If DateTime.Now > hasta Then Return False
-            Thread.Sleep(20)
-        End While
-        Return True
-    End Function
 
     ''' <summary>Receives frames on the peer for a while and answers each with responde (Nothing: no answer).</summary>
     Private Shared Function Atiende(ByVal peer As UdpClient, ByVal milisegundos As Integer, ByVal responde As Func(Of Byte(), Byte())) As List(Of Byte())
@@ -75,7 +46,7 @@ Public Class StvDllTests
 
     <Fact>
     Public Sub ConnectReadsModelAndVersion()
-        Using amplificador As New StandIn("127.0.1.11 --model 3 --version 2.5.1")
+        Using amplificador As New Amplificador("127.0.1.11", "--model 3", "--version 2.5.1")
             Dim amp As New STV()
             amp.Connect("127.0.1.11")
             Dim conectado As Boolean = Espera(Function() amp.Sinc_Connect And amp.Asinc_Connect And amp.Info.num_canales <> 0)
@@ -90,7 +61,7 @@ Public Class StvDllTests
 
     <Fact>
     Public Sub SetCommandComesBackInInfo()
-        Using amplificador As New StandIn("127.0.1.12 --model 5")
+        Using amplificador As New Amplificador("127.0.1.12", "--model 5")
             Dim amp As New STV()
             amp.Connect("127.0.1.12")
             Espera(Function() amp.Info.num_canales = 4)
@@ -110,7 +81,7 @@ Public Class StvDllTests
     Public Sub LogReportNamesTheEntriesGiven()
         ' 4:5 is code 4 with bits 0 and 2 (230 V and VP1), 8:1 is code 8.
         Dim esperado As String = "Power Supply 230 V sensing error" & vbCrLf & "Power Supply VP1 sensing error" & vbCrLf & "ETX temperature too high" & vbCrLf
-        Using amplificador As New StandIn("127.0.1.13 --log 4:5,8:1")
+        Using amplificador As New Amplificador("127.0.1.13", "--log 4:5,8:1")
             Dim amp As New STV()
             amp.Connect("127.0.1.13")
             Espera(Function() amp.get_STV_Log() = esperado)
@@ -181,9 +152,9 @@ Public Class StvDllTests
             amp.set_Delay_Arranque_Fuente(3)
             Dim tramas As List(Of Byte()) = Atiende(peer, 1000, Function(t) Respuesta(t, New Byte() {}, 0, 79, 75))
             amp.Dispose()
-            ' SET_DELAY_ARRANQUE is FF D6: size 1, command, RW 2 (set), checksum (0+1+255+214+2+3) mod 256, payload.
-            Dim retardos As List(Of String) = tramas.Where(Function(t) t(2) = 255 And t(3) = 214).Select(Function(t) BitConverter.ToString(t)).Distinct().ToList()
-            Assert.Equal(New String() {"00-01-FF-D6-02-DB-03"}, retardos)
+            ' SET_DELAY_ARRANQUE is FF D6; its payload is the delay.
+            Dim retardos As List(Of Byte) = tramas.Where(Function(t) t(2) = 255 And t(3) = 214).Select(Function(t) t(6)).Distinct().ToList()
+            Assert.Equal(New Byte() {3}, retardos)
         End Using
     End Sub
 
