@@ -53,6 +53,25 @@ Partial Public Class frmControlSTV
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid sorts a column by its shown text and never raises SortCompare, so once a column
+    ''' is sorted the rows are put in the order that dgvEquipos_SortCompare gives, compared while the
+    ''' grid is still unchanged. Columns it does not handle keep the order they have.
+    ''' </summary>
+    Private Sub dgvEquipos_Sorted(sender As Object, e As System.EventArgs) Handles dgvEquipos.Sorted
+        Dim columna As DataGridViewColumn = dgvEquipos.SortedColumn
+        If columna Is Nothing Then Return
+        Dim sentido As Integer = If(dgvEquipos.SortOrder = SortOrder.Descending, -1, 1)
+        Dim filas As List(Of DataGridViewRow) = dgvEquipos.Rows.Cast(Of DataGridViewRow)().ToList()
+        filas.Sort(Function(f1, f2)
+                       Dim orden As New DataGridViewSortCompareEventArgs(columna, f1.Cells(columna.Index).Value, f2.Cells(columna.Index).Value, f1.Index, f2.Index)
+                       dgvEquipos_SortCompare(dgvEquipos, orden)
+                       Return If(orden.Handled, sentido * orden.SortResult, f1.Index - f2.Index)
+                   End Function)
+        dgvEquipos.Rows.Clear()
+        dgvEquipos.Rows.AddRange(filas.ToArray())
+    End Sub
+
     Private Sub dgvEquipos_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvEquipos.KeyDown
         If e.KeyCode = Keys.Delete Then
             ' SuppressKeyPress keeps the grid from acting on Delete itself. Rows are then removed

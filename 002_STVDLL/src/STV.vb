@@ -368,8 +368,6 @@ Imports System.Text
         ' creates them again.
         On Error Resume Next
         'Poner todo a null
-        STV_ASINC_CONECTADO = False
-        STV_CONECTADO = False
         Erase STV_STRING_ERR
 
         If Not Hebra Is Nothing Then
@@ -404,6 +402,10 @@ Imports System.Text
             sckAsinc.Close()
             sckAsinc = Nothing
         End If
+        ' Cleared once both sockets are closed, so a reply that was still arriving cannot set them
+        ' again.
+        STV_ASINC_CONECTADO = False
+        STV_CONECTADO = False
 
         If Not tmrRefresco Is Nothing Then
             tmrRefresco.Close()
