@@ -369,8 +369,6 @@ Imports System.Text
         ' creates them again.
         On Error Resume Next
         'Poner todo a null
-        STV_ASINC_CONECTADO = False
-        STV_CONECTADO = False
         Erase STV_STRING_ERR
 
         If Not tmrRefresco Is Nothing Then
@@ -402,6 +400,10 @@ Imports System.Text
             sckAsinc.Close()
             sckAsinc = Nothing
         End If
+        ' Cleared once both sockets are closed, so a reply that was still arriving cannot set them
+        ' again.
+        STV_ASINC_CONECTADO = False
+        STV_CONECTADO = False
 
         If Not tmrRefresco Is Nothing Then
             tmrRefresco.Close()
