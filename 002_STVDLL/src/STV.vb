@@ -609,7 +609,7 @@ Imports System.Text
         On Error Resume Next
         'Meter en el comando de gain de salida del canal entrada o salida
         'channel-> 1 a 4
-        'e_s-> False entrada, True salida
+        'e_s-> True entrada, False salida
         'gain->tiene que estar entre 0 y -100
 
         'Verificar parámetros STV_COMMAND_SET_AMP_GAIN = 65534

@@ -247,8 +247,8 @@ Public Class Amplificador
 
     Private Sub Aplicar(ByVal comando As Integer, ByVal d() As Byte)
         Select Case comando
-            Case SET_AMP_GAIN ' channel, 0 input / 1 output, gain
-                If d.Length = 3 Then EnCanal(d, If(d(1) = 0, C_GAIN_IN, C_GAIN_OUT), 2)
+            Case SET_AMP_GAIN ' channel, 1 input / 0 output (as the program sends it), gain
+                If d.Length = 3 Then EnCanal(d, If(d(1) = 0, C_GAIN_OUT, C_GAIN_IN), 2)
             Case SET_AMP_ENABLE_FILTER : EnCanal(d, C_FILTRO, 1)
             Case SET_AMP_FILTER : EnCanal(d, C_FILTRO + 1, 1)
             Case SET_AMP_ENABLE_LIMITER : EnCanal(d, C_LIMITER, 1)
