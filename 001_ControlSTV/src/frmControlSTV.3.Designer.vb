@@ -1030,10 +1030,10 @@ Partial Class frmControlSTV
         'rbtCanal1
         '
         resources.ApplyResources(Me.rbtCanal1, "rbtCanal1")
+        Me.rbtCanal1.Tag = "1"
         Me.rbtCanal1.Checked = True
         Me.rbtCanal1.Name = "rbtCanal1"
         Me.rbtCanal1.TabStop = True
-        Me.rbtCanal1.Tag = "1"
         Me.ToolTip1.SetToolTip(Me.rbtCanal1, resources.GetString("rbtCanal1.ToolTip"))
         Me.rbtCanal1.UseVisualStyleBackColor = True
         '
