@@ -120,8 +120,8 @@ Partial Public Class frmControlSTV
         End If
 
         ' btn.Tag must convert to a Byte. It is the channel index passed to the dialog and to the
-        ' set calls.
-        frm = New frmCambiaZFCB(tipo, CByte(btn.Tag), valorString1)
+        ' set calls. The priority buttons (Tag "P") have no channel and pass 0 to the dialog.
+        frm = New frmCambiaZFCB(tipo, If(Prio, 0, CByte(btn.Tag)), valorString1)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             strTmp = CStr(frm.valor)
             ' Every write sits between detenerTimers and reanudarTimers. Any new branch must stay
