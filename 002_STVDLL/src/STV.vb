@@ -1259,8 +1259,8 @@ Imports System.Text
     End Function
 
     Public Function set_CobraNet_Nombre_Fuente(ByVal channel As Byte, ByVal nombre As String) As Byte
-        ' The name is trimmed and limited to 19 characters. The array is resized to the character
-        ' count plus one and that last byte is set to 0, so an ASCII name yields at most 20 bytes,
+        ' The name is trimmed and limited to 19 characters. The array is resized to the byte count
+        ' plus one and that last byte is set to 0, so an ASCII name yields at most 20 bytes,
         ' the size of the name fields in the info reply. A Nothing name trims to empty and sends
         ' only the terminator.
         On Error Resume Next
@@ -1274,8 +1274,8 @@ Imports System.Text
 
         Dim name() As Byte
         name = StrToByteArray(nombre)
-        ReDim Preserve name(nombre.Length)
-        name(nombre.Length) = 0 'Null terminator
+        ReDim Preserve name(name.Length)
+        name(name.Length - 1) = 0 'Null terminator
 
         Dim param(ch.Length + name.Length - 1) As Byte
 
@@ -1311,8 +1311,8 @@ Imports System.Text
         Dim name() As Byte
         name = StrToByteArray(nombre)
 
-        ReDim Preserve name(nombre.Length)
-        name(nombre.Length) = 0 'Null terminator
+        ReDim Preserve name(name.Length)
+        name(name.Length - 1) = 0 'Null terminator
 
         Dim param(ch.Length + name.Length - 1) As Byte
 
