@@ -329,9 +329,9 @@ Partial Public Class frmControlSTV
             Return
         End If
         detenerTimers()
-        ' False targets the input gain; the output handler passes True. CSByte throws
+        ' True targets the input gain; the output handler passes False. CSByte throws
         ' OverflowException unless the slider range stays within -128..127.
-        stvActiva.equipo.set_Amp_Gain(stvCanalActivo, False, CSByte(tkbGainInput1.Value))
+        stvActiva.equipo.set_Amp_Gain(stvCanalActivo, True, CSByte(tkbGainInput1.Value))
         reanudarTimers()
     End Sub
 
@@ -342,7 +342,7 @@ Partial Public Class frmControlSTV
         ' Here the label updates only when Automatico is True.
         lblGainOutput1.Text = CStr(tkbGainOutput1.Value)
         detenerTimers()
-        stvActiva.equipo.set_Amp_Gain(stvCanalActivo, True, CSByte(tkbGainOutput1.Value))
+        stvActiva.equipo.set_Amp_Gain(stvCanalActivo, False, CSByte(tkbGainOutput1.Value))
         reanudarTimers()
     End Sub
 

@@ -248,11 +248,10 @@ Partial Public Class frmControlSTV
     'Estado de la STV
     Private stvActiva As sEquipo
     ''' <summary>
-    ''' Byte holds 0 to 255 and starts at channel 1, the one rbtCanal1 shows checked: the designer
-    ''' checks it before giving it its Tag, so its CheckedChanged sets nothing. Assigning a value
-    ''' outside that range throws OverflowException at run time.
+    ''' Byte holds 0 to 255 and starts at 0 before any channel is picked. Assigning a value outside
+    ''' that range throws OverflowException at run time.
     ''' </summary>
-    Private stvCanalActivo As Byte = 1
+    Private stvCanalActivo As Byte
 
     ''' <summary>
     ''' These forms are Nothing until they are created. A modeless form that has been closed is
