@@ -143,4 +143,20 @@ Public Module Entorno
         Next
     End Sub
 
+    ''' <summary>
+    ''' Runs part of an answer that opens modal windows of its own (a file dialog, a message box).
+    ''' The answering timer does not tick again while it runs an answer, so a second one answers
+    ''' them meanwhile.
+    ''' </summary>
+    Public Sub ConContestador(ByVal accion As Action)
+        Dim otro As New Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler otro.Tick, AddressOf Contestar
+        otro.Start()
+        Try
+            accion()
+        Finally
+            otro.Dispose()
+        End Try
+    End Sub
+
 End Module
