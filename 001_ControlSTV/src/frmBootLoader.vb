@@ -330,7 +330,8 @@ Partial Public Class frmBootLoader
             numArchXmega = 0
 
             For i = 0 To filenames.Length - 1
-                nmbArch = Split(filenames(i), CNST_SEPARADOR_CARPETA)
+                ' GetFiles joins with the system's separator, which is "/" under Mono on Linux.
+                nmbArch = Split(filenames(i).Replace(System.IO.Path.DirectorySeparatorChar, CNST_SEPARADOR_CARPETA), CNST_SEPARADOR_CARPETA)
                 nmbDir = Split(nmbArch(nmbArch.Length - 1), ".")
                 extension = nmbDir(nmbDir.Length - 1)
                 If extension = CNST_EXTENSION_COLDFIRE Or extension = CNST_EXTENSION_INTEL Or extension = CNST_EXTENSION_XMEGA Then
