@@ -140,6 +140,10 @@ Public Class frmBuscaEquipos
                         End If
 
                         enableTimerSincronizacionDll(False)
+                        ' A fresh STV for the next address: a second Connect keeps this one's sockets,
+                        ' and Info keeps this one's version.
+                        objSTV.Dispose()
+                        objSTV = New STV_DLL.STV()
 
                     End If
                 End If
