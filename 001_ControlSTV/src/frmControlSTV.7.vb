@@ -478,7 +478,7 @@ Partial Public Class frmControlSTV
         Dim datosRGB()() As Byte
         Dim bytesporlinea As Integer
         Dim offset() As Byte
-        Dim inv As Integer
+        Dim inv As Long
         Dim fila As Integer
 
         Dim i, j As Byte
@@ -533,9 +533,10 @@ Partial Public Class frmControlSTV
             fich.Read(offset, 0, 4)
 
             ' Multi-byte fields are little-endian: byte 0 is least significant and each following
-            ' byte is weighted by one more factor of STV_ER_G_C1.
+            ' byte is weighted by one more factor of STV_ER_G_C1. The palette entry's last byte is
+            ' taken as Long, since 255 * 256 ^ 3 does not fit an Integer.
             inv = CInt(offset(0)) + CInt(offset(1)) * STV_ER_G_C1 + CInt(offset(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
-                  + CInt(offset(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
+                  + CLng(offset(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
 
             bmpancho = CInt(cabeceraDIB.bmpancho(0)) + CInt(cabeceraDIB.bmpancho(1)) * STV_ER_G_C1 _
                        + CInt(cabeceraDIB.bmpancho(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
