@@ -138,6 +138,7 @@ Partial Public Class frmControlSTV
             reanudarTimers()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, rm.GetString("MsgBoxError", System.Globalization.CultureInfo.CurrentCulture))
+            reanudarTimers()
         End Try
     End Sub
 
@@ -278,6 +279,7 @@ Partial Public Class frmControlSTV
             reanudarTimers()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, rm.GetString("MsgBoxError", System.Globalization.CultureInfo.CurrentCulture))
+            reanudarTimers()
         End Try
 
     End Sub
