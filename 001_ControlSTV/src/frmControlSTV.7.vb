@@ -732,9 +732,9 @@ Partial Public Class frmControlSTV
         ' Up to 2 channels means one amplifier module, otherwise two. This matches the
         ' channel-to-module mapping used for the measurements.
         If stvActiva.equipo.Info.num_canales <= 2 Then
-            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, tbxEquipoGen.Text, tbxIPgen.Text, 1)
+            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, CStr(dgvEquipos.SelectedRows(0).Cells(1).Value), CStr(dgvEquipos.SelectedRows(0).Cells(0).Value), 1)
         Else
-            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, tbxEquipoGen.Text, tbxIPgen.Text, 2)
+            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, CStr(dgvEquipos.SelectedRows(0).Cells(1).Value), CStr(dgvEquipos.SelectedRows(0).Cells(0).Value), 2)
         End If
 
         'hay que detener los timers
