@@ -132,6 +132,45 @@ Public Class DialogosTests
     End Sub
 
     <Fact>
+    Public Sub PresetFilesThatFailKeepTheWindowRefreshing()
+        Dim carpeta As String = CarpetaTemporal()
+        Dim roto As String = Path.Combine(carpeta, "roto.stv")
+        File.WriteAllText(roto, "not a preset")
+        Try
+            Using uno As New Amplificador("127.0.13.1", "--model", "1"), dos As New Amplificador("127.0.13.2", "--model", "1")
+                EnVentanaPrincipal(
+                    Sub(frm)
+                        AnadeEquipo(frm, uno.IP)
+                        AnadeEquipo(frm, dos.IP)
+                        Assert.True(Conectado(frm, uno.IP) AndAlso Conectado(frm, dos.IP))
+                        Selecciona(frm, uno.IP)
+
+                        ' Saved where no file can be written (a folder): an error, then the grid
+                        ' still notices an amplifier going away.
+                        CierraDialogo()
+                        frm.MenuEquipoGuardarPreset.PerformClick()
+                        frm.sfdPresetEquipo.FileName = carpeta
+                        Invoca(frm, "sfdPresetEquipo_FileOk", frm.sfdPresetEquipo, New CancelEventArgs())
+                        Assert.Single(Mensajes)
+                        uno.Dispose()
+                        Assert.True(Espera(Function() CStr(Fila(frm, uno.IP).Cells(3).Tag) = "off", 15))
+
+                        ' Loaded from a file that is no preset: likewise.
+                        CierraDialogo()
+                        frm.MenuEquipoCargarPreset.PerformClick()
+                        frm.ofdPresetEquipo.FileName = roto
+                        Invoca(frm, "ofdPresetEquipo_FileOk", frm.ofdPresetEquipo, New CancelEventArgs())
+                        Assert.Equal(2, Mensajes.Count)
+                        dos.Dispose()
+                        Assert.True(Espera(Function() CStr(Fila(frm, dos.IP).Cells(3).Tag) = "off", 15))
+                    End Sub)
+            End Using
+        Finally
+            Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ModuleSensingRecordsEachNewSampleAndChartsIt()
         Dim carpeta As String = CarpetaTemporal()
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
@@ -200,6 +239,38 @@ Public Class DialogosTests
             Next
             esperado.Add("Sheet 6: Analysis")
             Assert.Equal(esperado, File.ReadAllLines(Path.Combine(documento, "charts.txt")))
+        Finally
+            Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", Nothing)
+            Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModuleSensingWindowNamesTheSelectedAmplifier()
+        Dim carpeta As String = CarpetaTemporal()
+        Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
+        Try
+            Using uno As New Amplificador("127.0.13.1", "--model", "1"), dos As New Amplificador("127.0.13.2", "--model", "4")
+                EnVentanaPrincipal(
+                    Sub(frm)
+                        AnadeEquipo(frm, uno.IP)
+                        AnadeEquipo(frm, dos.IP)
+                        Assert.True(Conectado(frm, uno.IP) AndAlso Conectado(frm, dos.IP))
+                        ' The General tab shows the first; the second is selected on Measurements.
+                        Selecciona(frm, uno.IP)
+                        Assert.True(Espera(Function() frm.tbxIPgen.Text = uno.IP))
+                        frm.tbcSTV.SelectedTab = frm.tbcSTVmedidas
+                        Selecciona(frm, dos.IP)
+                        Abre(Of frmSensadoModulos)(
+                            AddressOf frm.btnSensadoMods.PerformClick,
+                            Sub(ventana)
+                                Assert.Equal(dos.IP, ventana.tbxIP.Text)
+                                Assert.Equal("STV-4200", ventana.tbxEquipo.Text)
+                                Assert.True(ventana.rbtMod2.Enabled)
+                                ventana.btnVolver.PerformClick()
+                            End Sub)
+                    End Sub)
+            End Using
         Finally
             Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", Nothing)
             Directory.Delete(carpeta, True)
