@@ -48,6 +48,16 @@ Public Class DialogosTests
         Assert.True(respondida)
     End Sub
 
+    ''' <summary>An amplifier stand-in, once it is up: it prints its first line after binding its ports.</summary>
+    Private Shared Function EnMarcha(ByVal ip As String, ByVal ParamArray opciones() As String) As Amplificador
+        Dim amp As New Amplificador(ip, opciones)
+        Dim hasta As DateTime = DateTime.Now.AddSeconds(20)
+        Do Until amp.Recibido(" at " & ip) OrElse DateTime.Now > hasta
+            Thread.Sleep(50)
+        Loop
+        Return amp
+    End Function
+
     Private Shared Function CarpetaTemporal() As String
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), "dialogos-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(carpeta)
@@ -70,26 +80,31 @@ Public Class DialogosTests
         frm.rbtCanal2.Checked = True
     End Sub
 
+    ''' <summary>Mutes channel 2 with its check box and waits until the amplifier reports it muted.</summary>
+    Private Shared Sub SilenciaCanal2(ByVal frm As frmControlSTV, ByVal ip As String)
+        MuestraCanal2(frm, ip)
+        Assert.True(Espera(Function() frm.chkMute.Enabled AndAlso Not frm.chkMute.Checked))
+        frm.chkMute.Checked = True
+        frm.rbtCanal1.Checked = True
+        Assert.True(Espera(Function() Not frm.chkMute.Checked))
+        frm.rbtCanal2.Checked = True
+        Assert.True(Espera(Function() frm.chkMute.Checked))
+    End Sub
+
     <Fact>
     Public Sub PresetSavedFromOneAmplifierLoadsIntoAnother()
         Dim carpeta As String = CarpetaTemporal()
         Dim archivo As String = Path.Combine(carpeta, "preset.stv")
         Try
-            Using origen As New Amplificador("127.0.13.1", "--model", "1"), destino As New Amplificador("127.0.13.2", "--model", "1")
+            Using origen As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), destino As Amplificador = EnMarcha("127.0.13.2", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, origen.IP)
                         AnadeEquipo(frm, destino.IP)
                         Assert.True(Conectado(frm, origen.IP) AndAlso Conectado(frm, destino.IP))
 
-                        ' Channel 2 of the first amplifier muted, as its check box sends it.
-                        MuestraCanal2(frm, origen.IP)
-                        Assert.True(Espera(Function() frm.chkMute.Enabled AndAlso Not frm.chkMute.Checked))
-                        frm.chkMute.Checked = True
-                        MuestraCanal2(frm, destino.IP)
-                        Assert.True(Espera(Function() Not frm.chkMute.Checked))
-                        MuestraCanal2(frm, origen.IP)
-                        Assert.True(Espera(Function() frm.chkMute.Checked))
+                        ' Channel 2 of the first amplifier muted.
+                        SilenciaCanal2(frm, origen.IP)
 
                         ' Equipo > Save preset, the dialog answered with a file name.
                         CierraDialogo()
@@ -104,13 +119,14 @@ Public Class DialogosTests
 
                         ' Equipo > Load preset into the second amplifier; a message shows while it loads.
                         MuestraCanal2(frm, destino.IP)
+                        Assert.True(Espera(Function() Not frm.chkMute.Checked))
                         Dim mensajeVisto As Boolean = False
                         Dim hasta As DateTime = DateTime.Now.AddSeconds(60)
                         Dim vigia As New Thread(Sub()
                                                     Do Until mensajeVisto OrElse DateTime.Now > hasta
                                                         Try
                                                             mensajeVisto = Application.OpenForms.OfType(Of frmMensaje)().Any(Function(m) m.lblMsj.Text.StartsWith("Loading the preset"))
-                                                        Catch ex As InvalidOperationException
+                                                        Catch ex As Exception
                                                         End Try
                                                         Thread.Sleep(50)
                                                     Loop
@@ -137,7 +153,7 @@ Public Class DialogosTests
         Dim roto As String = Path.Combine(carpeta, "roto.stv")
         File.WriteAllText(roto, "not a preset")
         Try
-            Using uno As New Amplificador("127.0.13.1", "--model", "1"), dos As New Amplificador("127.0.13.2", "--model", "1")
+            Using uno As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), dos As Amplificador = EnMarcha("127.0.13.2", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
@@ -176,15 +192,13 @@ Public Class DialogosTests
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
         Dim grabando As TimeSpan
         Try
-            Using amp As New Amplificador("127.0.13.1", "--model", "1")
+            Using amp As Amplificador = EnMarcha("127.0.13.1", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, amp.IP)
                         Assert.True(Conectado(frm, amp.IP))
                         ' Channel 2 muted, so its readings are silence.
-                        MuestraCanal2(frm, amp.IP)
-                        Assert.True(Espera(Function() frm.chkMute.Enabled))
-                        frm.chkMute.Checked = True
+                        SilenciaCanal2(frm, amp.IP)
                         frm.tbcSTV.SelectedTab = frm.tbcSTVgeneral
                         Assert.True(Espera(Function() frm.tbxIPgen.Text = amp.IP))
 
@@ -250,7 +264,7 @@ Public Class DialogosTests
         Dim carpeta As String = CarpetaTemporal()
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
         Try
-            Using uno As New Amplificador("127.0.13.1", "--model", "1"), dos As New Amplificador("127.0.13.2", "--model", "4")
+            Using uno As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), dos As Amplificador = EnMarcha("127.0.13.2", "--model", "4")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
@@ -282,7 +296,7 @@ Public Class DialogosTests
         Dim carpeta As String = CarpetaTemporal()
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
         Try
-            Using encendido As New Amplificador("127.0.13.1", "--model", "1"), apagado As New Amplificador("127.0.13.2", "--model", "1")
+            Using encendido As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), apagado As Amplificador = EnMarcha("127.0.13.2", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, encendido.IP)
@@ -376,7 +390,7 @@ Public Class DialogosTests
     Public Sub FirmwareUpdateForAllUploadsTheChosenFilesToEachAmplifier()
         Dim carpeta As String = CarpetaDeFirmware()
         Try
-            Using uno As New Amplificador("127.0.13.1"), dos As New Amplificador("127.0.13.2", "--version", "1.1.9")
+            Using uno As Amplificador = EnMarcha("127.0.13.1"), dos As Amplificador = EnMarcha("127.0.13.2", "--version", "1.1.9")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
@@ -406,7 +420,7 @@ Public Class DialogosTests
     Public Sub FirmwareSearchHandsFoundUnitsAndBlankBootloadersToTheUpdater()
         Dim carpeta As String = CarpetaDeFirmware()
         Try
-            Using normal As New Amplificador("127.0.13.1"), blanco As New Amplificador("127.0.13.2", "--bootloader")
+            Using normal As Amplificador = EnMarcha("127.0.13.1"), blanco As Amplificador = EnMarcha("127.0.13.2", "--bootloader")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, normal.IP)
@@ -451,7 +465,7 @@ Public Class DialogosTests
             imagen.Save(archivo, Imaging.ImageFormat.Bmp)
         End Using
         Try
-            Using uno As New Amplificador("127.0.13.1"), dos As New Amplificador("127.0.13.2")
+            Using uno As Amplificador = EnMarcha("127.0.13.1"), dos As Amplificador = EnMarcha("127.0.13.2")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
