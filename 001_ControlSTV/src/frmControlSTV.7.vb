@@ -478,7 +478,7 @@ Partial Public Class frmControlSTV
         Dim datosRGB()() As Byte
         Dim bytesporlinea As Integer
         Dim offset() As Byte
-        Dim inv As Integer
+        Dim inv As Long
         Dim fila As Integer
 
         Dim i, j As Byte
@@ -533,9 +533,10 @@ Partial Public Class frmControlSTV
             fich.Read(offset, 0, 4)
 
             ' Multi-byte fields are little-endian: byte 0 is least significant and each following
-            ' byte is weighted by one more factor of STV_ER_G_C1.
+            ' byte is weighted by one more factor of STV_ER_G_C1. The palette entry's last byte is
+            ' taken as Long, since 255 * 256 ^ 3 does not fit an Integer.
             inv = CInt(offset(0)) + CInt(offset(1)) * STV_ER_G_C1 + CInt(offset(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
-                  + CInt(offset(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
+                  + CLng(offset(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
 
             bmpancho = CInt(cabeceraDIB.bmpancho(0)) + CInt(cabeceraDIB.bmpancho(1)) * STV_ER_G_C1 _
                        + CInt(cabeceraDIB.bmpancho(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
@@ -731,9 +732,9 @@ Partial Public Class frmControlSTV
         ' Up to 2 channels means one amplifier module, otherwise two. This matches the
         ' channel-to-module mapping used for the measurements.
         If stvActiva.equipo.Info.num_canales <= 2 Then
-            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, tbxEquipoGen.Text, tbxIPgen.Text, 1)
+            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, CStr(dgvEquipos.SelectedRows(0).Cells(1).Value), CStr(dgvEquipos.SelectedRows(0).Cells(0).Value), 1)
         Else
-            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, tbxEquipoGen.Text, tbxIPgen.Text, 2)
+            sensadoModulos = New frmSensadoModulos(stvActiva.equipo, CStr(dgvEquipos.SelectedRows(0).Cells(1).Value), CStr(dgvEquipos.SelectedRows(0).Cells(0).Value), 2)
         End If
 
         'hay que detener los timers
