@@ -248,11 +248,10 @@ Partial Public Class frmControlSTV
     'Estado de la STV
     Private stvActiva As sEquipo
     ''' <summary>
-    ''' Byte holds 0 to 255. Assigning a value outside that range throws OverflowException at run
-    ''' time. It starts at channel 1, the one checked at start: rbtCanal1 is checked before it gets
-    ''' its Tag, so rbtCanal_CheckedChanged does not set it then.
+    ''' Byte holds 0 to 255 and starts at 0 before any channel is picked. Assigning a value outside
+    ''' that range throws OverflowException at run time.
     ''' </summary>
-    Private stvCanalActivo As Byte = 1
+    Private stvCanalActivo As Byte
 
     ''' <summary>
     ''' These forms are Nothing until they are created. A modeless form that has been closed is

@@ -87,9 +87,9 @@ Public Class UDP
 
     Public Sub Close()
         On Error Resume Next
-        ' Abort ends the listener loop through ThreadAbortException; the pause lets that happen
-        ' before the socket closes.
-        t.Abort()
+        ' Fin ends the listener loop once the closed socket wakes it; Thread.Abort is not used, as it
+        ' can crash Mono.
+        Fin = True
         Thread.Sleep(50)
         sckUDP.Shutdown(SocketShutdown.Both)
         sckUDP.Close()
@@ -105,7 +105,7 @@ Public Class UDP
         Dim Recibido(MaxBufferSize) As Byte
         Static Terminar As Boolean = False
         Dim Bytes As Integer
-        While Not Terminar
+        While Not Terminar And Not Fin
             Try
                 Thread.Sleep(1)
                 ' ReceiveFrom overwrites EndPoint with the sender's address, so RemoteHost,
