@@ -48,15 +48,12 @@ Public Class DialogosTests
         Assert.True(respondida)
     End Sub
 
-    ''' <summary>An amplifier stand-in, once it is up: it prints its first line after binding its ports.</summary>
-    Private Shared Function EnMarcha(ByVal ip As String, ByVal ParamArray opciones() As String) As Amplificador
-        Dim amp As New Amplificador(ip, opciones)
-        Dim hasta As DateTime = DateTime.Now.AddSeconds(20)
-        Do Until amp.Recibido(" at " & ip) OrElse DateTime.Now > hasta
-            Thread.Sleep(50)
-        Loop
-        Return amp
-    End Function
+    ''' <summary>The three files of CarpetaDeFirmware reached the amplifier, each at its CGI path.</summary>
+    Private Shared Sub RecibioElFirmware(ByVal amp As Amplificador)
+        Assert.True(amp.Recibido("/HX.bin: ctrl_v2.xga, 300 bytes"))
+        Assert.True(amp.Recibido("/HI.bin: disp_v2.itl, 200 bytes"))
+        Assert.True(amp.Recibido("/HS.bin: etx_v2.cfe, 100 bytes"))
+    End Sub
 
     Private Shared Function CarpetaTemporal() As String
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), "dialogos-" & Guid.NewGuid().ToString("N"))
@@ -96,7 +93,7 @@ Public Class DialogosTests
         Dim carpeta As String = CarpetaTemporal()
         Dim archivo As String = Path.Combine(carpeta, "preset.stv")
         Try
-            Using origen As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), destino As Amplificador = EnMarcha("127.0.13.2", "--model", "1")
+            Using origen As New Amplificador("127.0.13.1", "--model", "1"), destino As New Amplificador("127.0.13.2", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, origen.IP)
@@ -153,7 +150,7 @@ Public Class DialogosTests
         Dim roto As String = Path.Combine(carpeta, "roto.stv")
         File.WriteAllText(roto, "not a preset")
         Try
-            Using uno As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), dos As Amplificador = EnMarcha("127.0.13.2", "--model", "1")
+            Using uno As New Amplificador("127.0.13.1", "--model", "1"), dos As New Amplificador("127.0.13.2", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
@@ -192,7 +189,7 @@ Public Class DialogosTests
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
         Dim grabando As TimeSpan
         Try
-            Using amp As Amplificador = EnMarcha("127.0.13.1", "--model", "1")
+            Using amp As New Amplificador("127.0.13.1", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, amp.IP)
@@ -264,7 +261,7 @@ Public Class DialogosTests
         Dim carpeta As String = CarpetaTemporal()
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
         Try
-            Using uno As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), dos As Amplificador = EnMarcha("127.0.13.2", "--model", "4")
+            Using uno As New Amplificador("127.0.13.1", "--model", "1"), dos As New Amplificador("127.0.13.2", "--model", "4")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
@@ -296,7 +293,7 @@ Public Class DialogosTests
         Dim carpeta As String = CarpetaTemporal()
         Environment.SetEnvironmentVariable("CALC_STANDIN_DIR", carpeta)
         Try
-            Using encendido As Amplificador = EnMarcha("127.0.13.1", "--model", "1"), apagado As Amplificador = EnMarcha("127.0.13.2", "--model", "1")
+            Using encendido As New Amplificador("127.0.13.1", "--model", "1"), apagado As New Amplificador("127.0.13.2", "--model", "1")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, encendido.IP)
@@ -390,7 +387,7 @@ Public Class DialogosTests
     Public Sub FirmwareUpdateForAllUploadsTheChosenFilesToEachAmplifier()
         Dim carpeta As String = CarpetaDeFirmware()
         Try
-            Using uno As Amplificador = EnMarcha("127.0.13.1"), dos As Amplificador = EnMarcha("127.0.13.2", "--version", "1.1.9")
+            Using uno As New Amplificador("127.0.13.1"), dos As New Amplificador("127.0.13.2", "--version", "1.1.9")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)
@@ -406,9 +403,7 @@ Public Class DialogosTests
                             End Sub)
                     End Sub)
                 For Each amp In {uno, dos}
-                    Assert.True(amp.Recibido("/HX.bin: ctrl_v2.xga, 300 bytes"))
-                    Assert.True(amp.Recibido("/HI.bin: disp_v2.itl, 200 bytes"))
-                    Assert.True(amp.Recibido("/HS.bin: etx_v2.cfe, 100 bytes"))
+                    RecibioElFirmware(amp)
                 Next
             End Using
         Finally
@@ -420,7 +415,7 @@ Public Class DialogosTests
     Public Sub FirmwareSearchHandsFoundUnitsAndBlankBootloadersToTheUpdater()
         Dim carpeta As String = CarpetaDeFirmware()
         Try
-            Using normal As Amplificador = EnMarcha("127.0.13.1"), blanco As Amplificador = EnMarcha("127.0.13.2", "--bootloader")
+            Using normal As New Amplificador("127.0.13.1"), blanco As New Amplificador("127.0.13.2", "--bootloader")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, normal.IP)
@@ -447,9 +442,7 @@ Public Class DialogosTests
                             End Sub)
                     End Sub)
                 For Each amp In {normal, blanco}
-                    Assert.True(amp.Recibido("/HX.bin: ctrl_v2.xga, 300 bytes"))
-                    Assert.True(amp.Recibido("/HI.bin: disp_v2.itl, 200 bytes"))
-                    Assert.True(amp.Recibido("/HS.bin: etx_v2.cfe, 100 bytes"))
+                    RecibioElFirmware(amp)
                 Next
             End Using
         Finally
@@ -465,7 +458,7 @@ Public Class DialogosTests
             imagen.Save(archivo, Imaging.ImageFormat.Bmp)
         End Using
         Try
-            Using uno As Amplificador = EnMarcha("127.0.13.1"), dos As Amplificador = EnMarcha("127.0.13.2")
+            Using uno As New Amplificador("127.0.13.1"), dos As New Amplificador("127.0.13.2")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, uno.IP)

@@ -30,7 +30,11 @@ Public Module Entorno
                                                        If e.Data IsNot Nothing Then SyncLock Salida : Salida.Add(e.Data) : End SyncLock
                                                    End Sub
             proceso.BeginOutputReadLine()
-            Thread.Sleep(700)
+            ' Ready once it has said where it serves.
+            Dim hasta As DateTime = DateTime.Now.AddSeconds(20)
+            Do Until Recibido(" at " & ip) OrElse DateTime.Now > hasta
+                Thread.Sleep(50)
+            Loop
         End Sub
 
         Public Function Recibido(ByVal texto As String) As Boolean
