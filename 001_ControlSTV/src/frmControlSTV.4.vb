@@ -74,9 +74,10 @@ Partial Public Class frmControlSTV
 
     Private Sub dgvEquipos_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvEquipos.KeyDown
         If e.KeyCode = Keys.Delete Then
-            ' SuppressKeyPress keeps the grid from acting on Delete itself. Rows are then removed
-            ' only through dgvEquiposEliminaSeleccionados, which also disposes the unit and
-            ' removes its entry from equipos.
+            ' The grid does not delete rows itself (AllowUserToDeleteRows is off: Mono's grid acts
+            ' on Delete even with SuppressKeyPress). Rows are removed only through
+            ' dgvEquiposEliminaSeleccionados, which also disposes the unit and removes its entry
+            ' from equipos.
             e.SuppressKeyPress = True
             dgvEquiposEliminaSeleccionados()
             Thread.Sleep(1)

@@ -723,6 +723,7 @@ Partial Class frmControlSTV
         '
         resources.ApplyResources(Me.dgvEquipos, "dgvEquipos")
         Me.dgvEquipos.AllowUserToAddRows = False
+        Me.dgvEquipos.AllowUserToDeleteRows = False
         Me.dgvEquipos.AllowUserToResizeColumns = False
         Me.dgvEquipos.AllowUserToResizeRows = False
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.White

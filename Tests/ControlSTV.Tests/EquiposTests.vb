@@ -74,7 +74,7 @@ Public Class EquiposTests
                                Selecciona(frm, "127.0.11.13")
                                frm.MenuContextualEquiposEliminarSeleccionados.PerformClick()
                                Selecciona(frm, "127.0.11.14")
-                               Invoca(frm, "dgvEquipos_KeyDown", frm.dgvEquipos, New KeyEventArgs(Keys.Delete))
+                               Mensaje(frm.dgvEquipos, &H100, Keys.Delete, 0)   ' the Delete key
                                Assert.Equal({"127.0.11.15"}, IPs(frm))
 
                                ' A removed address leaves the program's list too, so it can be added again.
@@ -165,6 +165,11 @@ Public Class EquiposTests
                                    Assert.True(Espera(Function() activos.All(Function(h) Not h.IsAlive), 5))
                                End Sub)
         End Using
+    End Sub
+
+    ''' <summary>A window message to the control, as the program's message loop hands it on.</summary>
+    Private Shared Sub Mensaje(ByVal control As Control, ByVal tipo As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+        control.WindowTarget.OnMessage(Message.Create(control.Handle, tipo, New IntPtr(wParam), New IntPtr(lParam)))
     End Sub
 
     Private Shared Function IPs(ByVal frm As frmControlSTV) As String()
