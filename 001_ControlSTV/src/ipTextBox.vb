@@ -44,8 +44,52 @@ Namespace Global.ipTextbox
         Private Class Campo
             Inherits NumericUpDown
 
+            Public Sub New()
+                Dim caja As TextBox = Controls.OfType(Of TextBox)().First()
+                caja.WindowTarget = New CajaSegura(caja)
+            End Sub
+
             Public Sub Confirma()
                 If UserEdit Then ValidateEditText()
+            End Sub
+
+            ''' <summary>
+            ''' Mono leaves ChangingText set when the new text equals the shown one (no TextChanged
+            ''' clears it), and the user's next edit would then not count as UserEdit.
+            ''' </summary>
+            Protected Overrides Sub UpdateEditText()
+                MyBase.UpdateEditText()
+                ChangingText = False
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' Hands a field's text box its messages. Clicked at the right edge of a one-character text,
+        ''' Mono's text box puts the caret one past the end: a double click there throws at once, and
+        ''' the next key typed or selected throws after it, which would end the program. The throw is
+        ''' dropped and the caret goes back to the end of the text.
+        ''' </summary>
+        Private Class CajaSegura
+            Implements IWindowTarget
+
+            Private ReadOnly caja As TextBox
+            Private ReadOnly destino As IWindowTarget
+
+            Public Sub New(ByVal caja As TextBox)
+                Me.caja = caja
+                destino = caja.WindowTarget
+            End Sub
+
+            Public Sub OnHandleChange(ByVal newHandle As IntPtr) Implements IWindowTarget.OnHandleChange
+                destino.OnHandleChange(newHandle)
+            End Sub
+
+            Public Sub OnMessage(ByRef m As Message) Implements IWindowTarget.OnMessage
+                Try
+                    destino.OnMessage(m)
+                Catch ex As IndexOutOfRangeException
+                End Try
+                If caja.SelectionStart + caja.SelectionLength > caja.TextLength Then caja.Select(caja.TextLength, 0)
             End Sub
         End Class
 

@@ -107,9 +107,30 @@ Public Module Entorno
     ''' <summary>Adds one amplifier by IP as a user does: the first IP box, then the add button.</summary>
     Public Sub AnadeEquipo(ByVal frm As frmControlSTV, ByVal ip As String)
         frm.cbxRangoIPs.Checked = False
-        frm.ibxIP1.IPaddress = ip
+        Escribe(frm.ibxIP1, ip)
         frm.btnAddEquipos.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Types the address into an IP box as a user does: into each enabled field's own text box,
+    ''' left to right, focusing each in turn.
+    ''' </summary>
+    Public Sub Escribe(ByVal caja As Control, ByVal ip As String)
+        Dim octetos() As Control = Campos(caja)
+        For i As Integer = 0 To 3
+            If octetos(i).Enabled Then
+                Dim texto As TextBox = octetos(i).Controls.OfType(Of TextBox)().First()
+                texto.Focus()
+                texto.Text = ip.Split("."c)(i)
+                Application.DoEvents()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The four fields of an IP box, left to right.</summary>
+    Public Function Campos(ByVal caja As Control) As Control()
+        Return caja.Controls.Cast(Of Control)().OrderBy(Function(c) c.Left).ToArray()
+    End Function
 
     ''' <summary>Waits until the grid row of the address shows the amplifier connected.</summary>
     Public Function Conectado(ByVal frm As frmControlSTV, ByVal ip As String) As Boolean

@@ -24,13 +24,36 @@ Public Class EquiposTests
         Using amp As New Amplificador("127.0.11.3")
             EnVentanaPrincipal(Sub(frm)
                                    frm.cbxRangoIPs.Checked = True
-                                   frm.ibxIP1.IPaddress = "127.0.11.1"
-                                   frm.ibxIP2.IPaddress = "127.0.11.3"
+                                   Escribe(frm.ibxIP1, "127.0.11.1")
+                                   Escribe(frm.ibxIP2, "127.0.11.3")
                                    frm.btnAddEquipos.PerformClick()
                                    Assert.Equal({"127.0.11.1", "127.0.11.2", "127.0.11.3"}, IPs(frm))
                                    Assert.True(Conectado(frm, amp.IP))
                                End Sub)
         End Using
+    End Sub
+
+    ' Clicks and double clicks at every point of a field showing one character, each followed by
+    ' a key typed there, leave the program running and the field taking what is typed.
+    <Fact>
+    Public Sub ClicksAndDoubleClicksInAnIpFieldThenTyping()
+        EnVentanaPrincipal(Sub(frm)
+                               Dim campo As Control = Campos(frm.ibxIP1)(3)
+                               Dim texto As TextBox = campo.Controls.OfType(Of TextBox)().First()
+                               texto.Focus()
+                               For Each botones As Integer() In {New Integer() {&H201, &H202}, New Integer() {&H201, &H202, &H203, &H202}}
+                                   For x As Integer = 0 To texto.Width - 1
+                                       texto.Text = "3"
+                                       For Each tipo As Integer In botones
+                                           Mensaje(texto, tipo, If(tipo = &H202, 0, 1), (texto.Height \ 2) << 16 Or x)
+                                       Next
+                                       Mensaje(texto, &H102, AscW("7"c), 0)
+                                       Assert.Contains("7", texto.Text)
+                                   Next
+                               Next
+                               texto.Text = "7"
+                               Assert.Equal(7, frm.ibxIP1.RangeDValue)
+                           End Sub)
     End Sub
 
     ' The Logs tab shows the list only while the unit is connected, so the disconnection shows
