@@ -25,7 +25,7 @@ Public Class UDP
             RemoteHost = EndPoint.Address.ToString()
         End Get
         Set(ByVal value As String)
-            On Error Resume Next
+            ' An address that does not parse throws, so sends never go to the previous one.
             EndPoint.Address = IPAddress.Parse(Trim(value))
         End Set
     End Property
@@ -77,10 +77,12 @@ Public Class UDP
     End Sub
 
     Public Sub Bind()
-        On Error Resume Next
+        ' A port already in use throws to the caller, and no listener starts on the unbound socket.
         sckUDP.Bind(LocalPoint)
         If t Is Nothing Then
+            ' A background thread, so a listener left running does not keep the process alive.
             t = New Thread(AddressOf listener)
+            t.IsBackground = True
             t.Start()
         End If
     End Sub
