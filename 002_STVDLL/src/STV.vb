@@ -2768,7 +2768,8 @@ Imports System.Text
         'No tiene que acabar la hebra después de la inicialización
         'Tiene que estar en SIEMPRE, si no hay comandos que enviar
         'en cuanto lleguen los procesará, enviará al puerto =>
-        Static FlagFinishThread As Boolean = False
+        ' A local: a Static one stays set for this object and would end the thread of a later Connect.
+        Dim FlagFinishThread As Boolean = False
 
         'La hebra hay que acabarla
         ' Dispose empties the queue, and that ends the loop. Dispose does not abort the thread:
@@ -3229,7 +3230,8 @@ error_handle:
                     j = REFRESCO
                 End If
             Next
-            If j = REFRESCO Then
+            ' Next has already stepped j past the REFRESCO mark.
+            If j > REFRESCO Then
                 Exit For
             End If
         Next
