@@ -137,6 +137,7 @@ Partial Public Class frmControlSTV
 
             reanudarTimers()
         Catch ex As Exception
+            If ms IsNot Nothing Then ms.Close()
             MsgBox(ex.Message, MsgBoxStyle.Critical, rm.GetString("MsgBoxError", System.Globalization.CultureInfo.CurrentCulture))
             reanudarTimers()
         End Try
@@ -149,6 +150,7 @@ Partial Public Class frmControlSTV
         Dim openfile As OpenFileDialog
         Try
             bf = New BinaryFormatter
+            bf.Binder = New BinderPreset
             detenerTimers()
             openfile = CType(sender, OpenFileDialog)
 
@@ -278,11 +280,30 @@ Partial Public Class frmControlSTV
 
             reanudarTimers()
         Catch ex As Exception
+            If ms IsNot Nothing Then ms.Close()
+            quitarMensaje()
             MsgBox(ex.Message, MsgBoxStyle.Critical, rm.GetString("MsgBoxError", System.Globalization.CultureInfo.CurrentCulture))
             reanudarTimers()
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' A preset file names only STV_DLL.STV's own structures and their arrays; any other type is
+    ''' refused before an object of it is made.
+    ''' </summary>
+    Private Class BinderPreset
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim tipo As Type = Nothing
+            If typeName.StartsWith(GetType(STV_DLL.STV).FullName & "+") Then tipo = GetType(STV_DLL.STV).Assembly.GetType(typeName)
+            If tipo Is Nothing OrElse Not (If(tipo.IsArray, tipo.GetElementType(), tipo)).IsValueType Then
+                Throw New System.Runtime.Serialization.SerializationException(typeName)
+            End If
+            Return tipo
+        End Function
+    End Class
 
 #End Region ' 12 Apartado : Preset
 
@@ -392,7 +413,7 @@ Partial Public Class frmControlSTV
 
                     If msgError.Length > 0 Then
                         MsgBox(rm.GetString("LogoUploadError", System.Globalization.CultureInfo.CurrentCulture) + vbCrLf + msgError, MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", System.Globalization.CultureInfo.CurrentCulture))
-                    Else
+                    ElseIf cargaLogo.todos Or dgvEquipos.SelectedRows.Count > 0 Then
                         MsgBox(rm.GetString("LogoUploadOk", System.Globalization.CultureInfo.CurrentCulture), MsgBoxStyle.Information, "Control STV")
                     End If
                 Else

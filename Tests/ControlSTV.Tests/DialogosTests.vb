@@ -174,6 +174,19 @@ Public Class DialogosTests
                         frm.ofdPresetEquipo.FileName = roto
                         Invoca(frm, "ofdPresetEquipo_FileOk", frm.ofdPresetEquipo, New CancelEventArgs())
                         Assert.Equal(2, Mensajes.Count)
+
+                        ' A preset without its module data fails while it loads: its loading message goes too.
+                        Dim sinModulos As String = Path.Combine(carpeta, "sinmodulos.stv")
+                        Using escrito As New FileStream(sinModulos, FileMode.Create)
+                            Dim formateador As New BinaryFormatter()
+                            formateador.Serialize(escrito, New STV_DLL.STV.sSTV_INFO With {.num_canales = 2})
+                        End Using
+                        CierraDialogo()
+                        frm.MenuEquipoCargarPreset.PerformClick()
+                        frm.ofdPresetEquipo.FileName = sinModulos
+                        Invoca(frm, "ofdPresetEquipo_FileOk", frm.ofdPresetEquipo, New CancelEventArgs())
+                        Assert.Equal(3, Mensajes.Count)
+                        Assert.False(Application.OpenForms.OfType(Of frmMensaje)().Any())
                         dos.Dispose()
                         Assert.True(Espera(Function() CStr(Fila(frm, dos.IP).Cells(3).Tag) = "off", 15))
                     End Sub)
