@@ -67,6 +67,7 @@ Partial Public Class frmBootLoader
     Private tmrBloqueo As System.Timers.Timer
     Private tmrEspera As System.Timers.Timer
     Dim ExpiradoTmrEspera As Boolean
+    Dim numEsperas As Integer
     Dim hebra() As Thread
     Dim ts() As ParameterizedThreadStart
 
@@ -124,11 +125,20 @@ Partial Public Class frmBootLoader
 
     ''' <summary>
     ''' The flag is cleared before the timer starts so an earlier expiry cannot end a new wait at
-    ''' once.
+    ''' once. Update threads wait at the same time: each new wait restarts the timer, and only the
+    ''' last one to end stops it.
     ''' </summary>
     Private Sub EnableTimerEspera(ByVal enable As Boolean)
-        If enable Then ExpiradoTmrEspera = False
-        tmrEspera.Enabled = enable
+        SyncLock tmrEspera
+            If enable Then
+                ExpiradoTmrEspera = False
+                numEsperas += 1
+                tmrEspera.Stop()
+            Else
+                numEsperas -= 1
+            End If
+            tmrEspera.Enabled = numEsperas > 0
+        End SyncLock
     End Sub
 #End Region
 
@@ -285,7 +295,8 @@ Partial Public Class frmBootLoader
             If posArchivo = posFoco Then
                 If Valor Then 'Valor=Seleccionado
                     If nombreArchivo <> SelectArch(pos_micro).nmbSelect Then
-                        If Not SelectArch(pos_micro).posSelectListado = -1 And Not SelectArch(pos_micro).nmbSelect = "" Then
+                        ' The file held before is unticked, unless it is this one.
+                        If Not SelectArch(pos_micro).posSelectListado = -1 And Not SelectArch(pos_micro).nmbSelect = "" And SelectArch(pos_micro).posSelectListado <> posArchivo Then
                             ckLst.SetItemCheckState(SelectArch(pos_micro).posSelectListado, CheckState.Unchecked)
                         End If
                         SelectArch(pos_micro).posSelectListado = posArchivo
@@ -351,20 +362,32 @@ Partial Public Class frmBootLoader
         End Try
 
     End Sub
+    Public Delegate Sub cargaNuevoEstado_CB(ByVal indice As Integer, ByVal nEstado As Object, ByVal log As String)
     ''' <summary>
-    ''' Errors are swallowed, so a row removed or out of range is skipped without notice.
+    ''' Errors are swallowed, so a row removed or out of range is skipped without notice. The update
+    ''' threads write the grid through Invoke, on the UI thread.
     ''' </summary>
     Private Sub cargaNuevoEstado(ByVal indice As Integer, ByVal nEstado As Object, ByVal log As String)
         Try
-            dbEquipos.Rows(indice).Cells(CNST_DBGRIP_ESTADO).Value = nEstado
-            cargaApunteLog(indice, log)
+            If dbEquipos.InvokeRequired Then
+                dbEquipos.Invoke(New cargaNuevoEstado_CB(AddressOf cargaNuevoEstado), indice, nEstado, log)
+            Else
+                dbEquipos.Rows(indice).Cells(CNST_DBGRIP_ESTADO).Value = nEstado
+                cargaApunteLog(indice, log)
+            End If
         Catch ex As Exception
 
         End Try
     End Sub
 
+    Public Delegate Sub cargaEstadoActualizando_CB(ByVal indice As Integer, ByVal nValor As String)
     Private Sub cargaEstadoActualizando(ByVal indice As Integer, ByVal nValor As String)
-        dbEquipos.Rows(indice).Cells(CNST_DBGRIP_ACTUALIZANDO).Value = nValor
+        On Error Resume Next
+        If dbEquipos.InvokeRequired Then
+            dbEquipos.Invoke(New cargaEstadoActualizando_CB(AddressOf cargaEstadoActualizando), indice, nValor)
+        Else
+            dbEquipos.Rows(indice).Cells(CNST_DBGRIP_ACTUALIZANDO).Value = nValor
+        End If
     End Sub
 
     Private Function devuelveEstadoActualizando(ByVal indice As Integer) As String
@@ -404,6 +427,7 @@ Partial Public Class frmBootLoader
 
         Direction = IPAddress.Parse(ip)
         Result = aPing.Send(Direction)
+        aPing.Dispose()
         If Result.Status = IPStatus.Success Then
             hacerPing = True
         Else
@@ -425,8 +449,8 @@ Partial Public Class frmBootLoader
         If SelectArch(indexCGI).nmbSelect <> "" And hacerPing(dbEquipos.Rows(indice).Cells(CNST_DBGRIP_IP).Value.ToString) Then
             cuploader.Hostname = "http://" & dbEquipos.Rows(indice).Cells(CNST_DBGRIP_IP).Value.ToString
             cuploader.Path = getProcesoCGI(indexCGI)
+            cuploader.AddFileReference("archivo1", SelectArch(indexCGI).nmbSelect)
             For i = 0 To 2
-                cuploader.AddFileReference("archivo1", SelectArch(indexCGI).nmbSelect)
                 retCode = cuploader.BlockingUpload
                 If retCode = 1 Then
                     encoding = New UTF8Encoding
@@ -458,8 +482,8 @@ Partial Public Class frmBootLoader
         If nmbArchivo.Trim <> "" And hacerPing(address) Then
             cuploader.Hostname = "http://" & address
             cuploader.Path = getProcesoCGI(indexCGI)
+            cuploader.AddFileReference("archivo1", nmbArchivo)
             For i = 0 To 2
-                cuploader.AddFileReference("archivo1", nmbArchivo)
                 retCode = cuploader.BlockingUpload
                 If retCode = 1 Then
                     Exit For
@@ -592,6 +616,8 @@ Partial Public Class frmBootLoader
             End If
         Catch ex As Threading.ThreadAbortException
             cargaNuevoEstado(i, CNST_ERROR_ESTADO, "Error: Update Canceled.")
+        Catch ex As Exception
+            cargaNuevoEstado(i, CNST_ERROR_ESTADO, "Update Error.")
         Finally
             ' Always marks the row idle, which lets tmrBloqueo unlock the form once every row is
             ' done.
@@ -652,6 +678,7 @@ Partial Public Class frmBootLoader
         Catch ex As Threading.ThreadAbortException
             cargaNuevoEstado(pos, CNST_ERROR_ESTADO, "Error: Update Canceled.")
         Catch ex As Exception
+            cargaNuevoEstado(pos, CNST_ERROR_ESTADO, "Update Error.")
         Finally
             cargaEstadoActualizando(pos, "No")
         End Try
@@ -754,15 +781,15 @@ Partial Public Class frmBootLoader
     ''' call takes effect.
     ''' </summary>
     Private Sub ckLst_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ckLst.MouseDoubleClick
-        guardaSelectArch(CStr(ckLst.Items(ckLst.SelectedIndex)), ckLst.SelectedIndex, ckLst.GetItemChecked(ckLst.SelectedIndex))
+        If ckLst.SelectedIndex <> -1 Then guardaSelectArch(CStr(ckLst.Items(ckLst.SelectedIndex)), ckLst.SelectedIndex, ckLst.GetItemChecked(ckLst.SelectedIndex))
     End Sub
 
     Private Sub ckLst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckLst.SelectedIndexChanged
-        guardaSelectArch(CStr(ckLst.Items(ckLst.SelectedIndex)), ckLst.SelectedIndex, ckLst.GetItemChecked(ckLst.SelectedIndex))
+        If ckLst.SelectedIndex <> -1 Then guardaSelectArch(CStr(ckLst.Items(ckLst.SelectedIndex)), ckLst.SelectedIndex, ckLst.GetItemChecked(ckLst.SelectedIndex))
     End Sub
 
     Private Sub ckLst_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckLst.SelectedValueChanged
-        guardaSelectArch(CStr(ckLst.Items(ckLst.SelectedIndex)), ckLst.SelectedIndex, ckLst.GetItemChecked(ckLst.SelectedIndex))
+        If ckLst.SelectedIndex <> -1 Then guardaSelectArch(CStr(ckLst.Items(ckLst.SelectedIndex)), ckLst.SelectedIndex, ckLst.GetItemChecked(ckLst.SelectedIndex))
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -791,6 +818,9 @@ Partial Public Class frmBootLoader
                     For i = 0 To dbEquipos.RowCount - 1
                         If ts(i) IsNot Nothing Then ts(i) = Nothing
                         If hebra(i) IsNot Nothing Then hebra(i) = Nothing
+                        ' Marked before its thread starts, so the "No" of a thread that ends at once
+                        ' is not overwritten.
+                        cargaEstadoActualizando(i, "si")
                         If dbEquipos.Rows(i).Cells(CNST_DBGRIP_VER).Value <> "-1" Then
                             ts(i) = New ParameterizedThreadStart(AddressOf ActualizacionEquipos)
                             hebra(i) = New Thread(ts(i))
@@ -802,7 +832,6 @@ Partial Public Class frmBootLoader
                         End If
                         ' tmrBloqueo is switched on only after the first row is marked "si", so it
                         ' cannot unlock the form before any thread starts.
-                        cargaEstadoActualizando(i, "si")
                         If Not tmrBloqueo.Enabled Then
                             tmrBloqueo.Enabled = True
                         End If

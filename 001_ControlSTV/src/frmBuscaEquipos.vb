@@ -124,17 +124,22 @@ Public Class frmBuscaEquipos
                         Else
                             ' This is reached only when Connect returned 1 but no version arrived
                             ' in time. The device's web page is then checked for the
-                            ' blank-bootloader text.
-                            Dim miPagina = miWebClient.OpenRead("http://" + ipDestino)
-                            miLector = New System.IO.StreamReader(miPagina)
-                            Dim cadena As String = miLector.ReadToEnd()
+                            ' blank-bootloader text. A device without one is not listed, and the
+                            ' scan goes on.
+                            Try
+                                Dim miPagina = miWebClient.OpenRead("http://" + ipDestino)
+                                miLector = New System.IO.StreamReader(miPagina)
+                                Dim cadena As String = miLector.ReadToEnd()
+                                miLector.Close()
 
-                            ' Mid is 1-based, so IndexOf gets 1 added to read the same span.
-                            If cadena.IndexOf(COLDFIRE_EN_BLANCO) >= 0 AndAlso COLDFIRE_EN_BLANCO = Mid(cadena, cadena.IndexOf(COLDFIRE_EN_BLANCO) + 1, COLDFIRE_EN_BLANCO.Length) Then
-                                ' A version of "-1" marks a blank bootloader in the list sent for
-                                ' update.
-                                AgregaEquipo(True, ipDestino, "-1")
-                            End If
+                                ' Mid is 1-based, so IndexOf gets 1 added to read the same span.
+                                If cadena.IndexOf(COLDFIRE_EN_BLANCO) >= 0 AndAlso COLDFIRE_EN_BLANCO = Mid(cadena, cadena.IndexOf(COLDFIRE_EN_BLANCO) + 1, COLDFIRE_EN_BLANCO.Length) Then
+                                    ' A version of "-1" marks a blank bootloader in the list sent for
+                                    ' update.
+                                    AgregaEquipo(True, ipDestino, "-1")
+                                End If
+                            Catch ex As WebException
+                            End Try
 
                             miLector = Nothing
                         End If
@@ -151,8 +156,10 @@ Public Class frmBuscaEquipos
             ' Finally still runs after this Return.
             Return
         Catch ex As Exception
-            ' This also runs when Cancel aborts the thread. Finally then re-enables the buttons.
+            ' This also runs when Cancel aborts the thread, which is not reported. Finally then
+            ' re-enables the buttons.
             enableTimerSincronizacionDll(False)
+            If Not TypeOf ex Is ThreadAbortException Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
         Finally
             If (dbListadoEquipos.RowCount > 0) Then
                 EnableCmdExporta(True)
@@ -160,6 +167,7 @@ Public Class frmBuscaEquipos
             objSTV.Dispose()
             objSTV = Nothing
             EnableBotonesBusqueda(True)
+            miWebClient.Dispose()
             miWebClient = Nothing
             miLector = Nothing
         End Try
@@ -182,7 +190,8 @@ Public Class frmBuscaEquipos
 
     ''' <summary>
     ''' This returns True on the first successful reply. It returns False if reintentos is below 1.
-    ''' IPAddress.Parse throws on an invalid address, which ends the scan through its Catch.
+    ''' IPAddress.Parse throws on an invalid address, which ends the scan through its Catch with a
+    ''' message.
     ''' </summary>
     Private Function hacerPing(ByVal ip As String, ByVal reintentos As Integer) As Boolean
         Dim myPing As Ping = New Ping
@@ -200,6 +209,7 @@ Public Class frmBuscaEquipos
             End If
         Next
 
+        myPing.Dispose()
         Return sw
     End Function
 #End Region
@@ -259,8 +269,9 @@ Public Class frmBuscaEquipos
             direcionInicioVector = Split(txtIpInicio.Text.Trim(), ".")
             direcionFinVector = Split(txtIpFin.Text.Trim(), ".")
 
-            ' The range must stay within the start address's first three octets.
-            If (Not (direcionInicioVector(0) = direcionFinVector(0))) Or (Not (direcionInicioVector(1) = direcionFinVector(1))) Or (Not (direcionInicioVector(2) = direcionFinVector(2))) Then
+            ' The range must stay within the start address's first three octets. With no start
+            ' address, as when its own LostFocus cleared it, there is nothing to compare yet.
+            If UBound(direcionInicioVector) >= 2 AndAlso UBound(direcionFinVector) >= 2 AndAlso ((Not (direcionInicioVector(0) = direcionFinVector(0))) Or (Not (direcionInicioVector(1) = direcionFinVector(1))) Or (Not (direcionInicioVector(2) = direcionFinVector(2)))) Then
                 txtIpFin.Text = ""
             End If
         End If

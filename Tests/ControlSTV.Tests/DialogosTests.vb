@@ -364,9 +364,9 @@ Public Class DialogosTests
         End Try
     End Sub
 
-    ''' <summary>A folder with firmware files named as frmBootLoader reads them (version after "v"), and one it skips.</summary>
-    Private Shared Function CarpetaDeFirmware() As String
-        Dim carpeta As String = CarpetaTemporal()
+    ''' <summary>A folder (a new one, or the one given) with firmware files named as frmBootLoader reads them (version after "v"), and one it skips.</summary>
+    Private Shared Function CarpetaDeFirmware(Optional ByVal carpeta As String = Nothing) As String
+        If carpeta Is Nothing Then carpeta = CarpetaTemporal()
         File.WriteAllBytes(Path.Combine(carpeta, "ctrl_v2.xga"), New Byte(299) {})
         File.WriteAllBytes(Path.Combine(carpeta, "disp_v2.itl"), New Byte(199) {})
         File.WriteAllBytes(Path.Combine(carpeta, "etx_v2.cfe"), New Byte(99) {})
@@ -374,21 +374,23 @@ Public Class DialogosTests
         Return carpeta
     End Function
 
-    ''' <summary>In frmBootLoader: Load folder, answered with the given folder, then each listed file ticked.</summary>
+    ''' <summary>In frmBootLoader: Load folder, answered with the given folder, then a click on each listed file.</summary>
     Private Shared Sub EligeArchivos(ByVal ventana As frmBootLoader, ByVal carpeta As String)
         CierraDialogo(Sub() ventana.fldRuta.SelectedPath = carpeta)
         ConContestador(AddressOf ventana.btnCarga.PerformClick)
         For i As Integer = 0 To ventana.ckLst.Items.Count - 1
-            ' A click on a file ticks it, then selects it.
-            ventana.ckLst.SetItemChecked(i, True)
-            ventana.ckLst.SelectedIndex = i
+            Clic(ventana.ckLst, Centro(ventana.ckLst.GetItemRectangle(i)))
         Next
     End Sub
+
+    Private Shared Function Centro(ByVal r As Rectangle) As Point
+        Return New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2)
+    End Function
 
     ''' <summary>Starts the update and waits until no row is updating; gives each row's IP, version and log.</summary>
     Private Shared Function Actualiza(ByVal ventana As frmBootLoader) As String()
         ventana.cmdActualizacion.PerformClick()
-        Assert.True(Espera(Function() ventana.cmdActualizacion.Enabled, 60))
+        Assert.True(Espera(Function() ventana.cmdActualizacion.Enabled AndAlso ventana.grbPathArchivos.Enabled, 60))
         Dim filas As New List(Of String)
         For Each r As DataGridViewRow In ventana.dbEquipos.Rows
             filas.Add(r.Cells(0).Value & " " & r.Cells(1).Value & " " & r.Cells(4).Value)
@@ -398,7 +400,10 @@ Public Class DialogosTests
 
     <Fact>
     Public Sub FirmwareUpdateForAllUploadsTheChosenFilesToEachAmplifier()
-        Dim carpeta As String = CarpetaDeFirmware()
+        ' At first it holds only a ColdFire file with a "v" that no number follows.
+        Dim carpeta As String = CarpetaTemporal()
+        Dim sinVersion As String = Path.Combine(carpeta, "etx_dev.cfe")
+        File.WriteAllBytes(sinVersion, New Byte(99) {})
         Try
             Using uno As New Amplificador("127.0.13.1"), dos As New Amplificador("127.0.13.2", "--version", "1.1.9")
                 EnVentanaPrincipal(
@@ -409,9 +414,26 @@ Public Class DialogosTests
                         Abre(Of frmBootLoader)(
                             AddressOf frm.ActualizarFirmwareDeTodosLosEquiposToolStripMenuItem.PerformClick,
                             Sub(ventana)
+                                ' That file's version cannot be read: each row's update fails, and the
+                                ' window goes on.
                                 EligeArchivos(ventana, carpeta)
+                                Assert.Equal({"127.0.13.1 1.2.3 Update Error.", "127.0.13.2 1.1.9 Update Error."}, Actualiza(ventana))
+
+                                File.Delete(sinVersion)
+                                EligeArchivos(ventana, CarpetaDeFirmware(carpeta))
                                 Assert.Equal({"ctrl_v2.xga", "disp_v2.itl", "etx_v2.cfe"}, ventana.ckLst.Items.Cast(Of String)().OrderBy(Function(a) a))
+                                ' A double click on the file just ticked leaves it ticked.
+                                Clic(ventana.ckLst, Centro(ventana.ckLst.GetItemRectangle(2)), True)
+                                Assert.True(ventana.ckLst.GetItemChecked(2))
                                 Assert.Equal({"127.0.13.1 1.2.3 Update Ok.", "127.0.13.2 1.1.9 Update Ok."}, Actualiza(ventana))
+                                ' Again: the rows are done at once, and the window unlocks.
+                                Assert.Equal({"127.0.13.1 1.2.3 Update Ok.", "127.0.13.2 1.1.9 Update Ok."}, Actualiza(ventana))
+
+                                ' Reloaded, no file is selected: a double click below the files changes nothing.
+                                CierraDialogo()
+                                ConContestador(AddressOf ventana.btnCarga.PerformClick)
+                                Clic(ventana.ckLst, New Point(5, ventana.ckLst.ClientSize.Height - 5), True)
+                                Assert.Equal(3, ventana.ckLst.Items.Count)
                                 ventana.Close()
                             End Sub)
                     End Sub)
@@ -428,7 +450,8 @@ Public Class DialogosTests
     Public Sub FirmwareSearchHandsFoundUnitsAndBlankBootloadersToTheUpdater()
         Dim carpeta As String = CarpetaDeFirmware()
         Try
-            Using normal As New Amplificador("127.0.13.1"), blanco As New Amplificador("127.0.13.2", "--bootloader")
+            ' Nothing answers at 127.0.13.2 but the address itself (no web page).
+            Using normal As New Amplificador("127.0.13.1"), blanco As New Amplificador("127.0.13.3", "--bootloader")
                 EnVentanaPrincipal(
                     Sub(frm)
                         AnadeEquipo(frm, normal.IP)
@@ -437,20 +460,25 @@ Public Class DialogosTests
                         Abre(Of frmBootLoader)(
                             AddressOf frm.ActualizarFirmwareDeLosEquiposSeleccionadosToolStripMenuItem.PerformClick,
                             Sub(ventana)
-                                ' Clear the list, then Add: search 127.0.13.1 to .2 and send what it finds.
+                                ' Clear the list, then Add: search 127.0.13.1 to .3 and send what it finds.
                                 ventana.cmdBorraEquipos.PerformClick()
                                 ConContestador(
                                     Sub() Abre(Of frmBuscaEquipos)(
                                         AddressOf ventana.cmdAgregaEquipo.PerformClick,
                                         Sub(busca)
-                                            busca.txtIpInicio.Text = normal.IP
-                                            busca.txtIpFin.Text = blanco.IP
+                                            ' The end typed first; leaving the start box has cleared its "192.168.0.".
+                                            For Each paso In {Sub() busca.txtIpInicio.Focus(), Sub() busca.txtIpFin.Focus(), Sub() busca.txtIpFin.Text = blanco.IP,
+                                                              Sub() busca.txtIpInicio.Focus(), Sub() busca.txtIpInicio.Text = normal.IP, Sub() busca.cmdInicia.Focus()}
+                                                paso()
+                                                Application.DoEvents()
+                                            Next
+                                            Assert.Equal({normal.IP, blanco.IP}, {busca.txtIpInicio.Text, busca.txtIpFin.Text})
                                             busca.cmdInicia.PerformClick()
                                             Assert.True(Espera(Function() busca.cmdInicia.Enabled, 30))
                                             busca.cmdExporta.PerformClick()
                                         End Sub))
                                 EligeArchivos(ventana, carpeta)
-                                Assert.Equal({"127.0.13.1 1.2.3 Update Ok.", "127.0.13.2 -1 Update Ok."}, Actualiza(ventana))
+                                Assert.Equal({"127.0.13.1 1.2.3 Update Ok.", "127.0.13.3 -1 Update Ok."}, Actualiza(ventana))
                                 ventana.Close()
                             End Sub)
                     End Sub)

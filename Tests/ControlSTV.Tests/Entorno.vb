@@ -148,6 +148,19 @@ Public Module Entorno
         Application.DoEvents()
     End Sub
 
+    ''' <summary>A window message to the control, as the program's message loop hands it on.</summary>
+    Public Sub Mensaje(ByVal control As Control, ByVal tipo As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+        control.WindowTarget.OnMessage(Message.Create(control.Handle, tipo, New IntPtr(wParam), New IntPtr(lParam)))
+    End Sub
+
+    ''' <summary>A click (or with doble, a double click) of the left button at a point of the control.</summary>
+    Public Sub Clic(ByVal control As Control, ByVal punto As Drawing.Point, Optional ByVal doble As Boolean = False)
+        For Each tipo As Integer In If(doble, {&H201, &H202, &H203, &H202}, {&H201, &H202})
+            Mensaje(control, tipo, If(tipo = &H202, 0, 1), punto.Y << 16 Or punto.X)
+        Next
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Runs a private handler of a form, as its event would (a dialog's FileOk, a Scroll).</summary>
     Public Sub Invoca(ByVal frm As Object, ByVal manejador As String, ByVal sender As Object, ByVal e As EventArgs)
         frm.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(frm, {sender, e})

@@ -190,11 +190,6 @@ Public Class EquiposTests
         End Using
     End Sub
 
-    ''' <summary>A window message to the control, as the program's message loop hands it on.</summary>
-    Private Shared Sub Mensaje(ByVal control As Control, ByVal tipo As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
-        control.WindowTarget.OnMessage(Message.Create(control.Handle, tipo, New IntPtr(wParam), New IntPtr(lParam)))
-    End Sub
-
     Private Shared Function IPs(ByVal frm As frmControlSTV) As String()
         Return frm.dgvEquipos.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
     End Function
