@@ -32,8 +32,9 @@ Partial Public Class frmSensadoFuente
             oDoc.getCurrentController().getFrame().getContainerWindow().setVisible(True)
             oDoc.getCurrentController().getFrame().getComponentWindow().setVisible(True)
             ' Removes the active sheet each pass until only one sheet is left, which is then
-            ' renamed.
-            Do While oDoc.getSheets().getCount() > 1
+            ' renamed. A document that did not open is skipped: under Resume Next a failing
+            ' condition would enter the loop again and again.
+            Do While oDoc IsNot Nothing AndAlso oDoc.getSheets().getCount() > 1
                 oHojasin = oDoc.getCurrentController().getActiveSheet
                 oHojaste = oDoc.getSheets()
                 Dim HojaName As String = oHojasin.getName

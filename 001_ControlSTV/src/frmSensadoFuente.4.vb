@@ -55,9 +55,11 @@ Partial Public Class frmSensadoFuente
             ipAddress = STV.ip.Split(".")(3)
             If STV_Conectados(ipAddress) Then
 
-                ' OO_Documents is keyed by the full address, and the readings land on whichever
-                ' sheet is active in that document.
-                OO_Hoja = OO_Documents.Item(STV.ip).getCurrentController.getActiveSheet()
+                ' OO_Documents is keyed by the full address, and the readings land on that
+                ' document's "Análisis" sheet, whichever sheet is shown. If the lookup fails, nothing
+                ' is written, rather than into the previous device's sheet.
+                OO_Hoja = Nothing
+                OO_Hoja = OO_Documents.Item(STV.ip).getSheets().getByName("Análisis")
                 ' The time is written as text without zero padding, e.g. 09:05:03 becomes "9:5:3".
                 OO_Hoja.getCellRangeByName("A" & Linea).setString(System.DateTime.Now.Hour.ToString & ":" & System.DateTime.Now.Minute & ":" & System.DateTime.Now.Second.ToString())
                 OO_Hoja.getCellRangeByName("B" & Linea).setValue(STV.equipo.Info.FNTE_ALIM_230I)

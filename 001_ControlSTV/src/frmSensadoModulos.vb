@@ -179,7 +179,7 @@ Public Class frmSensadoModulos
             'Tomamos la hoja activa
             OO_Hoja = OO_Document.getCurrentController.getActiveSheet
 
-            Dim cell As Object = OO_Hoja.getCellRangeByName("A1:AA1")
+            Dim cell As Object = OO_Hoja.getCellRangeByName("A1:AB1")
             Dim col As Object = cell.getColumns
             col.optimalWidth = True
 
@@ -548,7 +548,7 @@ Public Class frmSensadoModulos
             OO_Hoja.getCellRangeByName("P" & Linea).setString("CLIP_+(C2)")
             OO_Hoja.getCellRangeByName("Q" & Linea).setString("V_-(C2)")
             OO_Hoja.getCellRangeByName("R" & Linea).setString("I_-(C2)")
-            OO_Hoja.getCellRangeByName("S" & Linea).setString("CLIP_-(C2")
+            OO_Hoja.getCellRangeByName("S" & Linea).setString("CLIP_-(C2)")
             OO_Hoja.getCellRangeByName("T" & Linea).setString("V_VPP(C2)")
             OO_Hoja.getCellRangeByName("U" & Linea).setString("I_VPP(C2)")
             OO_Hoja.getCellRangeByName("V" & Linea).setString("DC(C2)")
@@ -556,7 +556,7 @@ Public Class frmSensadoModulos
             OO_Hoja.getCellRangeByName("X" & Linea).setString("VUM_E_PEAK(C2)")
             OO_Hoja.getCellRangeByName("Y" & Linea).setString("VUM_S_RMS(C2)")
             OO_Hoja.getCellRangeByName("Z" & Linea).setString("VUM_S_PEAK(C2)")
-            OO_Hoja.getCellRangeByName("AA" & Linea).setString("V_RMS_DB(C1))")
+            OO_Hoja.getCellRangeByName("AA" & Linea).setString("V_RMS_DB(C1)")
             OO_Hoja.getCellRangeByName("AB" & Linea).setString("V_RMS_DB(C2)")
 
             ' Widths are in 1/100 mm, so 4000 sets every column to 40 mm.
@@ -668,9 +668,8 @@ Public Class frmSensadoModulos
             RMSdB(0) = STV.Info.modAmp(mod_index).Canal(0).Sense.tensionRMSdB
             RMSdB(1) = STV.Info.modAmp(mod_index).Canal(1).Sense.tensionRMSdB
 
-            ' Rows go to whichever sheet is active at each tick, so the Analysis sheet must stay
-            ' active while recording.
-            OO_Hoja = OO_Document.getCurrentController.getActiveSheet
+            ' Rows go to the Analysis sheet, whichever sheet is active.
+            OO_Hoja = OO_Document.getSheets.getByName(rm.GetString("Analysis", System.Globalization.CultureInfo.CurrentCulture))
             ' The unsigned readings are divided by 1000 into a Double, so 12345 is written as
             ' 12.345. Clip, DC, meter and dB values are written unscaled.
             OO_Hoja.getCellRangeByName("A" & Linea).setValue(tensionRP(0) / 1000)

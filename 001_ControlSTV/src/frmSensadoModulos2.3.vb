@@ -19,9 +19,10 @@ Partial Public Class frmSensadoModulos2
             Dim rangoAddress() As Object, StructRektangle As Object
 
             OO_Hoja = OO_Document.getCurrentController.getActiveSheet
-            ' A1:AA1 spans 27 columns. Taking its columns sizes the whole columns, not just row 1.
+            ' A1:AB1 spans the 28 data columns. Taking its columns sizes the whole columns, not just
+            ' row 1.
             ' This applies to whichever sheet is active.
-            Rango = OO_Hoja.getCellRangeByName("A1:AA1")
+            Rango = OO_Hoja.getCellRangeByName("A1:AB1")
                 Rango = Rango.getColumns
                 Rango.optimalWidth = True
 

@@ -103,7 +103,7 @@ Partial Public Class frmSensadoModulos2
             OO_Hoja.getCellRangeByName("P" & Linea).setString("CLIP_+(C2)")
             OO_Hoja.getCellRangeByName("Q" & Linea).setString("V_-(C2)")
             OO_Hoja.getCellRangeByName("R" & Linea).setString("I_-(C2)")
-            OO_Hoja.getCellRangeByName("S" & Linea).setString("CLIP_-(C2")
+            OO_Hoja.getCellRangeByName("S" & Linea).setString("CLIP_-(C2)")
             OO_Hoja.getCellRangeByName("T" & Linea).setString("V_VPP(C2)")
             OO_Hoja.getCellRangeByName("U" & Linea).setString("I_VPP(C2)")
             OO_Hoja.getCellRangeByName("V" & Linea).setString("DC(C2)")
@@ -112,7 +112,7 @@ Partial Public Class frmSensadoModulos2
             OO_Hoja.getCellRangeByName("Y" & Linea).setString("VUM_S_RMS(C2)")
             OO_Hoja.getCellRangeByName("Z" & Linea).setString("VUM_S_PEAK(C2)")
 
-            OO_Hoja.getCellRangeByName("AA" & Linea).setString("V_RMS_DB(C1))")
+            OO_Hoja.getCellRangeByName("AA" & Linea).setString("V_RMS_DB(C1)")
             OO_Hoja.getCellRangeByName("AB" & Linea).setString("V_RMS_DB(C2)")
 
             ' Widths are in 1/100 mm, so 4000 sets every column to 40 mm; a CharWeight of 150 is

@@ -87,9 +87,8 @@ Partial Public Class frmSensadoModulos2
          Vrms(0) = STV.Info.modAmp(NumMod).Canal(0).Sense.tensionRMSdB
          Vrms(1) = STV.Info.modAmp(NumMod).Canal(1).Sense.tensionRMSdB
 
-         ' The active sheet is fetched on every tick, so rows go to whichever sheet is active at
-         ' that moment.
-         OO_Hoja = OO_Document.getCurrentController().getActiveSheet()
+         ' Rows go to the "Análisis" sheet, whichever sheet is active.
+         OO_Hoja = OO_Document.getSheets().getByName("Análisis")
          ' Scaled by 1000, so a raw 12500 is written as 12.5. The clip, DC and meter columns are
          ' written unscaled.
          OO_Hoja.getCellRangeByName("A" & Linea).setValue(tension(0) / 1000)
