@@ -128,6 +128,7 @@ Partial Public Class frmControlSTV
                     ' every lookup in equipos goes through that cell.
                     equipos.Add(nuevoEquipo, dirIP)
                     dgvEquipos.Rows.Add(dirIP)
+                    dgvEquiposNuevoEquipo = True
                 End If
             End If
         Catch ex As Exception

@@ -497,7 +497,7 @@ Partial Public Class frmControlSTV
 
             ' Fields are read back to back in file order: 14 bytes of file header, then 40 bytes
             ' of DIB header.
-            fich = New System.IO.FileStream(fichero, IO.FileMode.Open)
+            fich = New System.IO.FileStream(fichero, IO.FileMode.Open, IO.FileAccess.Read)
             fich.Read(cabecera.bmptipo, 0, 2)
             fich.Read(cabecera.bmptamfich, 0, 4)
             fich.Read(cabecera.bmpr1, 0, 2)
@@ -667,7 +667,7 @@ Partial Public Class frmControlSTV
 
     Private Sub OpenFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ofdListaIPs.FileOk
 
-        ' An exception stops the loop, so entries after it are not added, and nothing is reported.
+        ' An exception stops the loop, so entries after it are not added; it is reported.
         Try
             Dim ofd As OpenFileDialog = CType(sender, OpenFileDialog)
             Dim fich As IO.StreamReader
@@ -690,7 +690,7 @@ Partial Public Class frmControlSTV
             Next c
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, rm.GetString("MsgBoxError", Globalization.CultureInfo.CurrentCulture))
         End Try
 
     End Sub
