@@ -77,7 +77,7 @@ Public Class UDP
     End Sub
 
     Public Sub Bind()
-        ' A port already in use throws to the caller, and no listener starts on the unbound socket.
+        ' A bind that fails throws to the caller, and no listener starts on the unbound socket.
         sckUDP.Bind(LocalPoint)
         If t Is Nothing Then
             ' A background thread, so a listener left running does not keep the process alive.
