@@ -22,22 +22,22 @@ Public Class UDP
     Public Property RemoteHost() As String
         Get
             On Error Resume Next
-            RemoteHost = EndPoint.Address.ToString()
+            RemoteHost = RemotePoint.Address.ToString()
         End Get
         Set(ByVal value As String)
             ' An address that does not parse throws, so sends never go to the previous one.
-            EndPoint.Address = IPAddress.Parse(Trim(value))
+            RemotePoint.Address = IPAddress.Parse(Trim(value))
         End Set
     End Property
 
     Public Property RemotePort() As Integer
         Get
             On Error Resume Next
-            RemotePort = EndPoint.Port
+            RemotePort = RemotePoint.Port
         End Get
         Set(ByVal value As Integer)
             On Error Resume Next
-            EndPoint.Port = value
+            RemotePoint.Port = value
         End Set
     End Property
 
@@ -50,16 +50,14 @@ Public Class UDP
     Public Sub SendData(ByVal Data As String)
         On Error Resume Next
         ' Characters outside ASCII are sent as '?'.
-        Dim Ascii As ASCIIEncoding = New ASCIIEncoding
-        Dim EnvioBuffer() As Byte = Ascii.GetBytes(Data)
-        sckUDP.SendTo(EnvioBuffer, EnvioBuffer.Length, SocketFlags.None, EndPoint)
+        Dim EnvioBuffer() As Byte = Encoding.ASCII.GetBytes(Data)
+        sckUDP.SendTo(EnvioBuffer, EnvioBuffer.Length, SocketFlags.None, RemotePoint)
         EnvioBuffer = Nothing
-        Ascii = Nothing
     End Sub
 
     Public Sub SendData(ByVal Data() As Byte)
         On Error Resume Next
-        If Not Data Is Nothing Then sckUDP.SendTo(Data, Data.Length, SocketFlags.None, EndPoint)
+        If Not Data Is Nothing Then sckUDP.SendTo(Data, Data.Length, SocketFlags.None, RemotePoint)
     End Sub
 
     Public Sub GetData(ByRef Data As String)
@@ -79,11 +77,11 @@ Public Class UDP
     Public Sub Bind()
         ' A bind that fails throws to the caller, and no listener starts on the unbound socket.
         sckUDP.Bind(LocalPoint)
-        If t Is Nothing Then
+        If listenerThread Is Nothing Then
             ' A background thread, so a listener left running does not keep the process alive.
-            t = New Thread(AddressOf listener)
-            t.IsBackground = True
-            t.Start()
+            listenerThread = New Thread(AddressOf listener)
+            listenerThread.IsBackground = True
+            listenerThread.Start()
         End If
     End Sub
 
@@ -96,9 +94,9 @@ Public Class UDP
         sckUDP.Shutdown(SocketShutdown.Both)
         sckUDP.Close()
         sckUDP = Nothing
-        EndPoint = Nothing
+        RemotePoint = Nothing
         LocalPoint = Nothing
-        t = Nothing
+        listenerThread = Nothing
     End Sub
 
     Private Sub listener()
@@ -110,9 +108,9 @@ Public Class UDP
         While Not Terminar And Not Fin
             Try
                 Thread.Sleep(1)
-                ' ReceiveFrom overwrites EndPoint with the sender's address, so RemoteHost,
+                ' ReceiveFrom overwrites RemotePoint with the sender's address, so RemoteHost,
                 ' RemotePort and later SendData calls follow the source of the last datagram.
-                Bytes = sckUDP.ReceiveFrom(Recibido, EndPoint)
+                Bytes = sckUDP.ReceiveFrom(Recibido, RemotePoint)
                 If Bytes > 0 Then
                     tamBufferUDP = CUShort(Bytes)
                     ' BufferUDP now refers to the receive array itself, so its content holds only
@@ -131,8 +129,8 @@ Public Class UDP
     Private Const MaxBufferSize As UShort = 1500
     Private BufferUDP(MaxBufferSize) As Byte
     Private sckUDP As System.Net.Sockets.Socket
-    Private t As Thread
-    Private EndPoint As New IPEndPoint(IPAddress.Any, 0)
+    Private listenerThread As Thread
+    Private RemotePoint As New IPEndPoint(IPAddress.Any, 0)
     Private LocalPoint As New IPEndPoint(IPAddress.Any, 0)
     Private Fin As Boolean = False
     Private tamBufferUDP As UShort = 0

@@ -203,7 +203,7 @@ Public Class EquiposTests
     ''' <summary>The amplifier's sender thread and the listener threads of its two sockets.</summary>
     Private Shared Function Hilos(ByVal stv As STV_DLL.STV) As IEnumerable(Of Thread)
         Dim privado As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        Dim escucha As FieldInfo = GetType(Global.Socket.UDP).GetField("t", privado)
+        Dim escucha As FieldInfo = GetType(Global.Socket.UDP).GetField("listenerThread", privado)
         Return {CType(GetType(STV_DLL.STV).GetField("Hebra", privado).GetValue(stv), Thread),
                 CType(escucha.GetValue(GetType(STV_DLL.STV).GetField("sckSinc", privado).GetValue(stv)), Thread),
                 CType(escucha.GetValue(GetType(STV_DLL.STV).GetField("sckAsinc", privado).GetValue(stv)), Thread)}
