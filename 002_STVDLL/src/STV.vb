@@ -1860,13 +1860,13 @@ Imports System.Text
 
         ' Only RW 1 (get) and RW 2 (set) are accepted. Set replies must also carry 79 and 75 in
         ' bytes 6 and 7.
-        If (ComandoSinc(4) <> 1 And ComandoSinc(4) <> 2) Then
+        If (ComandoSinc(4) <> UDP_GET And ComandoSinc(4) <> UDP_SET) Then
             ComandoSinc = Nothing
             FlagSync = False
             Exit Sub
         End If
 
-        If (ComandoSinc(4) = 2) Then
+        If (ComandoSinc(4) = UDP_SET) Then
             If Not (ComandoSinc(6) = 79 And ComandoSinc(7) = 75) Then
                 FlagSync = False
                 ComandoSinc = Nothing
@@ -1891,7 +1891,7 @@ Imports System.Text
         STV_CONECTADO = True
 
         ' Set replies carry nothing to store, so only get replies are parsed.
-        If (STV_COMANDO.Comando(4) = 1) Then
+        If (STV_COMANDO.Comando(4) = UDP_GET) Then
             Me.procesa_STV_Sinc_Command(ComandoSinc)
         End If
         ' Clearing Busy lets the sender thread take the next queued command.
@@ -1930,13 +1930,13 @@ Imports System.Text
             Exit Sub
         End If
 
-        If (ComandoAsinc(4) <> 1 And ComandoAsinc(4) <> 2) Then
+        If (ComandoAsinc(4) <> UDP_GET And ComandoAsinc(4) <> UDP_SET) Then
             ComandoAsinc = Nothing
             FlagSync = False
             Exit Sub
         End If
 
-        If (ComandoAsinc(4) = 2) Then
+        If (ComandoAsinc(4) = UDP_SET) Then
             If Not (ComandoAsinc(6) = 79 And ComandoAsinc(7) = 75) Then
                 ComandoAsinc = Nothing
                 FlagSync = False
@@ -1957,7 +1957,7 @@ Imports System.Text
         STV_ASINC_CONECTADO = True
         STV_ASINC_INTENTOS = 0
 
-        If (ComandoAsinc(4) = 1) Then
+        If (ComandoAsinc(4) = UDP_GET) Then
             Me.procesa_STV_Asinc_Command(ComandoAsinc)
         End If
         ComandoAsinc = Nothing
@@ -2841,7 +2841,7 @@ Imports System.Text
         ' the 6 header bytes.
         On Error Resume Next
         Dim comando_byte(5) As Byte
-        Dim Size As New sSTV_Protocolo
+        Dim Trama As New sSTV_Protocolo
         Dim Size_byte() As Byte
         Dim Command_byte() As Byte
         Dim CheckSum As UInt64
@@ -2850,12 +2850,12 @@ Imports System.Text
 
         Dim i As Integer
 
-        Size.Size = 0
+        Trama.Size = 0
         If Not (Param Is Nothing) Then
-            Size.Size += Param.Length
+            Trama.Size += Param.Length
         End If
-        Size.Command = Command
-        Size.RW = RW
+        Trama.Command = Command
+        Trama.RW = RW
 
 
         'Convertir size a byte array y con esot calculamos el checksum 
@@ -2864,24 +2864,24 @@ Imports System.Text
         ' high byte first, as the wire expects.
         Array.Reverse(Command_byte)
 
-        Size_byte = BitConverter.GetBytes(Size.Size)
+        Size_byte = BitConverter.GetBytes(Trama.Size)
         Array.Reverse(Size_byte)
 
         CheckSum = Size_byte(0)
         CheckSum = CheckSum + Size_byte(1)
         CheckSum = CheckSum + Command_byte(0)
         CheckSum = CheckSum + Command_byte(1)
-        CheckSum = CheckSum + (Size.RW)
+        CheckSum = CheckSum + (Trama.RW)
 
         'Obtener de los parámetros el datos y calcular CheckSum
         If Not (Param Is Nothing) Then
-            Size.Data = Param
+            Trama.Data = Param
             For i = 0 To Param.Length - 1
-                CheckSum = CheckSum + (Size.Data(i))
+                CheckSum = CheckSum + (Trama.Data(i))
             Next
         End If
         CheckSum = CheckSum Mod 256
-        Size.CheckSum = CheckSum
+        Trama.CheckSum = CheckSum
 
 
         'Pasar struct a byte array como va el comando
@@ -2891,8 +2891,8 @@ Imports System.Text
         comando_byte(1) = Size_byte(1) 'Segundo byte de tamaño 
         comando_byte(2) = Command_byte(0) 'Primer byte de comando
         comando_byte(3) = Command_byte(1) 'Segundo byte de comando
-        comando_byte(4) = Size.RW  'Byte de RW 
-        comando_byte(5) = Size.CheckSum  'Byte de CHECKSUM
+        comando_byte(4) = Trama.RW  'Byte de RW 
+        comando_byte(5) = Trama.CheckSum  'Byte de CHECKSUM
 
         'Si hay datos adicionales los añadimos
         If Not (Param Is Nothing) Then
@@ -2906,7 +2906,7 @@ Imports System.Text
         End If
 
         comando_byte = Nothing
-        Size = Nothing
+        Trama = Nothing
         Command_byte = Nothing
         Size_byte = Nothing
         Return res
@@ -3220,18 +3220,18 @@ error_handle:
         ' Output-map values below 9 return here and leave both outputs at 0.
         If stv_CM2 < 0 Then Return STV_ERR_GENERICO
 
-        Dim i, j As Object
+        Dim i, j As Integer
         For i = 0 To CInt(STV_Info.num_canales - 1)
             For j = 0 To 7
                 If STV_Info.ucCM2_RxSubMap(i, j) = (stv_CM2 + 33) Then
                     input_ch = CByte(j + 1)
                     addr_bundle = STV_Info.usCM2_RxBundle(i)
                     'Asignar las compartarivas
-                    j = REFRESCO
+                    j = 10
                 End If
             Next
-            ' Next has already stepped j past the REFRESCO mark.
-            If j > REFRESCO Then
+            ' Next has already stepped j past the mark of 10.
+            If j > 10 Then
                 Exit For
             End If
         Next
