@@ -187,11 +187,11 @@ Partial Public Class frmControlSTV
                 .set_Enable_EtherNet(info.hay_EtherNet)
 
                 Dim ut As New System.Text.UTF8Encoding
-                Dim byt As Byte
+                Dim longitud As Byte
                 Dim indmodAmp As Byte
                 Dim indcanal As Byte
                 Dim indice As Byte
-                Dim strMensaje As String
+                Dim nombre As String
 
 
                 For canal As Byte = 1 To info.num_canales
@@ -228,7 +228,7 @@ Partial Public Class frmControlSTV
                     .set_Amp_Enable_Equalizer(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableEq)
 
                     For indice = 0 To 6
-                        Thread.Sleep(TMR_CON)
+                        Thread.Sleep(1000)
                         .set_Amp_Equalizer(canal, indice + 1, info.modAmp(indmodAmp).Canal(indcanal).BoostEq(indice), _
                                                           info.modAmp(indmodAmp).Canal(indcanal).FreqEq(indice), _
                                                           info.modAmp(indmodAmp).Canal(indcanal).Q_SlopeEq(indice), _
@@ -239,23 +239,23 @@ Partial Public Class frmControlSTV
 
                     .set_Amp_Enable_Loudness(canal, info.modAmp(indmodAmp).Canal(indcanal).EnableLoudNess)
 
-                    Thread.Sleep(TMR_CON)
-                    byt = 0
-                    While byt < 20 AndAlso info.modAmp(indmodAmp).Canal(indcanal).Nombre_Fuente_Cobranet(byt) <> 0
-                        byt += 1
+                    Thread.Sleep(1000)
+                    longitud = 0
+                    While longitud < 20 AndAlso info.modAmp(indmodAmp).Canal(indcanal).Nombre_Fuente_Cobranet(longitud) <> 0
+                        longitud += 1
                     End While
 
-                    strMensaje = ut.GetString(info.modAmp(indmodAmp).Canal(indcanal).Nombre_Fuente_Cobranet, 0, byt)
-                    .set_CobraNet_Nombre_Fuente(canal, strMensaje)
+                    nombre = ut.GetString(info.modAmp(indmodAmp).Canal(indcanal).Nombre_Fuente_Cobranet, 0, longitud)
+                    .set_CobraNet_Nombre_Fuente(canal, nombre)
 
-                    Thread.Sleep(TMR_CON)
-                    byt = 0
-                    While byt < 20 AndAlso info.modAmp(indmodAmp).Canal(indcanal).Nombre_Zona_Cobranet(byt) <> 0
-                        byt += 1
+                    Thread.Sleep(1000)
+                    longitud = 0
+                    While longitud < 20 AndAlso info.modAmp(indmodAmp).Canal(indcanal).Nombre_Zona_Cobranet(longitud) <> 0
+                        longitud += 1
                     End While
 
-                    strMensaje = ut.GetString(info.modAmp(indmodAmp).Canal(indcanal).Nombre_Zona_Cobranet, 0, byt)
-                    .set_CobraNet_Nombre_Zona(canal, strMensaje)
+                    nombre = ut.GetString(info.modAmp(indmodAmp).Canal(indcanal).Nombre_Zona_Cobranet, 0, longitud)
+                    .set_CobraNet_Nombre_Zona(canal, nombre)
 
                 Next
 

@@ -281,21 +281,21 @@ Partial Public Class frmControlSTV
         End If
         detenerTimers()
         mostrarMensaje(rm.GetString("LoadFactVals", CultureInfo.CurrentCulture))
-        Dim resultado As Byte = stvActiva.equipo.set_Amp_Presets(1, 3)
+        stvActiva.equipo.set_Amp_Presets(1, 3)
         Thread.Sleep(2000)
-        resultado = stvActiva.equipo.set_Amp_Presets(2, 3)
+        stvActiva.equipo.set_Amp_Presets(2, 3)
         Thread.Sleep(2000)
         If stvActiva.equipo.Info.num_canales > 2 Then
-            resultado = stvActiva.equipo.set_Amp_Presets(3, 3)
+            stvActiva.equipo.set_Amp_Presets(3, 3)
             Thread.Sleep(2000)
-            resultado = stvActiva.equipo.set_Amp_Presets(4, 3)
+            stvActiva.equipo.set_Amp_Presets(4, 3)
             Thread.Sleep(3000)
         Else
-            ' Two-channel units wait TMR_CON (1000 ms) here instead of the 5000 ms spent on
-            ' channels 3 and 4.
-            Thread.Sleep(TMR_CON)
+            ' Two-channel units wait 1000 ms here instead of the 5000 ms spent on channels 3
+            ' and 4.
+            Thread.Sleep(1000)
         End If
-        resultado = stvActiva.equipo.set_Amp_Presets(80, 3)
+        stvActiva.equipo.set_Amp_Presets(80, 3)
         Thread.Sleep(2000)
         quitarMensaje()
         reanudarTimers()

@@ -35,7 +35,7 @@ Partial Public Class frmControlSTV
         valorString1 = ""
         valorString2 = ""
         Dim frm As frmCambiaZFCB
-        Dim strTmp As String
+        Dim valorNuevo As String
         Dim Prio As Boolean = False     ' no es el particular de Prio
         Dim tipo As Byte
         ' The first matching prefix wins, checked in the order Zn, Fn, Kn, Bd. The Kn buttons edit
@@ -123,45 +123,45 @@ Partial Public Class frmControlSTV
         ' set calls. The priority buttons (Tag "P") have no channel and pass 0 to the dialog.
         frm = New frmCambiaZFCB(tipo, If(Prio, 0, CByte(btn.Tag)), valorString1)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            strTmp = CStr(frm.valor)
+            valorNuevo = CStr(frm.valor)
             ' Every write sits between detenerTimers and reanudarTimers. Any new branch must stay
             ' inside that pair.
             detenerTimers()
             If tipo = 0 Then       ' ZONA
                 ' A return value of 2 means the name was rejected as too long. Other values show
                 ' no message.
-                If stvActiva.equipo.set_CobraNet_Nombre_Zona(CByte(btn.Tag), strTmp) = 2 Then
+                If stvActiva.equipo.set_CobraNet_Nombre_Zona(CByte(btn.Tag), valorNuevo) = 2 Then
                     MsgBox(rm.GetString("ZoneNameTooLong", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                 End If
             ElseIf tipo = 1 Then   ' FUENTE
-                If stvActiva.equipo.set_CobraNet_Nombre_Fuente(CByte(btn.Tag), strTmp) = 2 Then
+                If stvActiva.equipo.set_CobraNet_Nombre_Fuente(CByte(btn.Tag), valorNuevo) = 2 Then
                     MsgBox(rm.GetString("SourceNameTooLong", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                 End If
             ElseIf tipo = 2 Then   ' CANAL
                 'Como lo de prioNet es diferente, llamo a una de estas funciones o a la otra...
                 If Prio Then
                     ' The priority setting takes no channel index, only (bundle, channel).
-                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorString2), CByte(strTmp)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorString2), CByte(valorNuevo)) = 2 Then   '1 Ok, 2 Error
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 Else
                     ' set_CobraNet takes (index, bundle as UShort, channel as Byte). Here the new
                     ' channel comes from the dialog and the bundle from its text box. For example,
                     ' channel 3 with bundle box "250" calls set_CobraNet(Tag, 250, 3).
-                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorString2), CByte(strTmp)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorString2), CByte(valorNuevo)) = 2 Then   '1 Ok, 2 Error
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 End If
             ElseIf tipo = 3 Then   ' BAND
                 'Como lo de prioNet es diferente, llamo a una de estas funciones o a la otra...
                 If Prio Then
-                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(strTmp), CByte(valorString2)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorNuevo), CByte(valorString2)) = 2 Then   '1 Ok, 2 Error
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 Else
                     ' Same argument order as the channel case, but here the dialog supplies the
                     ' bundle and the text box supplies the channel.
-                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(strTmp), CByte(valorString2)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorNuevo), CByte(valorString2)) = 2 Then   '1 Ok, 2 Error
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 End If
@@ -192,7 +192,7 @@ Partial Public Class frmControlSTV
         reanudarTimers()
     End Sub
 
-    Private Sub btBorraIncidencias_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBorraIncidencias.Click
+    Private Sub btBorraIncidencias_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBorraIncidencias.Click
         ' This clears both the active unit's stored list and the list on screen, so the log does
         ' not come back when the unit is selected again.
         stvActiva.incidencias.Items.Clear()

@@ -95,8 +95,8 @@ Partial Public Class frmControlSTV
                         tbxVersionGen.Text = lstvInfo2.Version
                         tbxClaveGen.Text = lstvInfo2.Clave
                         ' Pads Clave with leading zeros. Each inner test adds another zero only if
-                        ' the outer test against TMR_CON passed too.
-                        If lstvInfo2.Clave < TMR_CON Then
+                        ' the outer test against 1000 passed too.
+                        If lstvInfo2.Clave < 1000 Then
                             tbxClaveGen.Text = "0" & tbxClaveGen.Text
                             If lstvInfo2.Clave < 100 Then
                                 tbxClaveGen.Text = "0" & tbxClaveGen.Text
@@ -346,14 +346,14 @@ Partial Public Class frmControlSTV
                             lstIncidencias.Items.AddRange(stvActiva.incidencias.Items)
                         End If
                         ' Errores(4) is a bit field: 1 is 230 V, 2 is 230 I, 4 is VP1, 8 is VP2,
-                        ' 16 is 12 V, 64 is communications, and STV_ER_MPC3008 is the load bit.
+                        ' 16 is 12 V, 64 is communications, and 32 is the load bit.
                         ' Every other entry counts as an error when it is nonzero. Errores needs
                         ' at least 9 entries.
                         chkErr12V.Checked = (lstvInfo2.Errores(4) And 16) <> 0
                         chkErr230I.Checked = (lstvInfo2.Errores(4) And 2) <> 0
                         chkErr230V.Checked = (lstvInfo2.Errores(4) And 1) <> 0
                         chkErr3008.Checked = lstvInfo2.Errores(2) <> 0
-                        chkErrCarga.Checked = (lstvInfo2.Errores(4) And STV_ER_MPC3008) <> 0
+                        chkErrCarga.Checked = (lstvInfo2.Errores(4) And 32) <> 0
                         chkErrCobraNet.Checked = lstvInfo2.Errores(1) <> 0
                         chkErrComunicacion.Checked = (lstvInfo2.Errores(4) And 64) <> 0
                         ChkErrFrontal.Checked = lstvInfo2.Errores(7) <> 0

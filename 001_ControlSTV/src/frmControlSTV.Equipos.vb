@@ -8,7 +8,7 @@ Imports STV_DLL.STV.enumEstadoEsperado
 Partial Public Class frmControlSTV
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmControlSTV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'IDIOMA--------------------------
         ChangeLanguage("en-GB")
@@ -53,7 +53,7 @@ Partial Public Class frmControlSTV
 
     End Sub
 
-    Private Sub Form2_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub frmControlSTV_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         ' Timers stop first so no tick reaches a device while it is being disposed.
         detenerTimers()
         For Each itemEquipo As sEquipo In equipos
@@ -148,15 +148,15 @@ Partial Public Class frmControlSTV
     End Sub
     Private Sub btnAddEquipos_Click(sender As System.Object, e As System.EventArgs) Handles btnAddEquipos.Click
         Try
-            Dim equiposAanyadir As String
+            Dim ipAnyadir As String
             If cbxRangoIPs.Checked Then
-                Dim cangeMin, cRangeMax, dRangeSup As Byte
-                cangeMin = ibxIP1.RangeCValue.ToString
-                cRangeMax = ibxIP2.RangeCValue.ToString
+                Dim cRange, cRangeMax, dRangeSup As Byte
+                cRange = ibxIP1.RangeCValue
+                cRangeMax = ibxIP2.RangeCValue
 
-                Do While (cangeMin <= cRangeMax)
+                Do While (cRange <= cRangeMax)
                     ' Only the final third-octet value stops at ibxIP2's last octet.
-                    If cangeMin < cRangeMax Then
+                    If cRange < cRangeMax Then
                         dRangeSup = 254
                     Else
                         dRangeSup = CByte(ibxIP2.RangeDValue)
@@ -164,17 +164,17 @@ Partial Public Class frmControlSTV
                     Dim dRange As Byte
                     ' Only the first third-octet value starts at ibxIP1's last octet; every later
                     ' one starts at 1.
-                    If cangeMin <= CByte(ibxIP1.RangeCValue) Then
+                    If cRange <= CByte(ibxIP1.RangeCValue) Then
                         dRange = CByte(ibxIP1.RangeDValue)
                     Else
                         dRange = 1
                     End If
                     Do While (dRange <= dRangeSup)
-                        equiposAanyadir = ibxIP1.RangeAValue.ToString & "." & ibxIP1.RangeBValue.ToString & "." & cangeMin & "." & dRange
-                        dgvEquiposNuevoEquipo(equiposAanyadir)
+                        ipAnyadir = ibxIP1.RangeAValue.ToString & "." & ibxIP1.RangeBValue.ToString & "." & cRange & "." & dRange
+                        dgvEquiposNuevoEquipo(ipAnyadir)
                         dRange += 1
                     Loop
-                    cangeMin += 1
+                    cRange += 1
                 Loop
             Else
                 dgvEquiposNuevoEquipo(ibxIP1.IPaddress)

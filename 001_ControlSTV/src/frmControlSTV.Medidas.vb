@@ -297,14 +297,14 @@ Partial Public Class frmControlSTV
     Private Sub medidasCanal(ByVal c As Byte)
         'vamos a actualizar las medidas de uno de los canales
         On Error Resume Next
-        Dim kc As Byte
-        Dim tam As Byte
+        Dim indCanal As Byte
+        Dim indModAmp As Byte
         If (c = 1) Or (c = 2) Then
-            tam = 0
-            kc = CByte(c - 1)
+            indModAmp = 0
+            indCanal = CByte(c - 1)
         ElseIf (c = 3) Or (c = 4) Then
-            tam = 1
-            kc = CByte(c - 3)
+            indModAmp = 1
+            indCanal = CByte(c - 3)
         Else
             Exit Sub
         End If
@@ -314,38 +314,38 @@ Partial Public Class frmControlSTV
         ' Controls are found by name inside pnlMedCh<c>. Renaming one silently leaves that field
         ' unfilled.
         With tbcSTVmedidas.Controls("pnlMedCh" & CStr(c))
-            .Controls("tbxMedVumECh" & CStr(c)).Text = CStr(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.vumetroEntradaPEAK)
+            .Controls("tbxMedVumECh" & CStr(c)).Text = CStr(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.vumetroEntradaPEAK)
 
             ' Readings come in thousandths and are shown in units: 12000 shows as 12.00.
-            .Controls("tbxMedVCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.tensionVpp) / 1000, "#0.00")
+            .Controls("tbxMedVCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.tensionVpp) / 1000, "#0.00")
 
-            .Controls("tbxMedICh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.corrienteVpp) / 1000, "#0.00")
+            .Controls("tbxMedICh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.corrienteVpp) / 1000, "#0.00")
 
             ' Impedance is V / I. With 12000 and 3000 the result is 12.00 / 3.00 = 4.00, and the
             ' power below is 12.00 * 3.00 = 36.000.
-            .Controls("tbxMedZCh" & CStr(c)).Text = Format((CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.tensionVpp) / 1000) _
-                                                           / (CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.corrienteVpp) / 1000), "#0.00")
+            .Controls("tbxMedZCh" & CStr(c)).Text = Format((CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.tensionVpp) / 1000) _
+                                                           / (CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.corrienteVpp) / 1000), "#0.00")
 
-            .Controls("tbxMedPCh" & CStr(c)).Text = Format((CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.tensionVpp) / 1000) _
-                                                           * (CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.corrienteVpp) / 1000), "#0.000")
+            .Controls("tbxMedPCh" & CStr(c)).Text = Format((CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.tensionVpp) / 1000) _
+                                                           * (CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.corrienteVpp) / 1000), "#0.000")
 
-            .Controls("tbxMedVpCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.tensionRamaPositiva) / 1000, "#0.00")
+            .Controls("tbxMedVpCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.tensionRamaPositiva) / 1000, "#0.00")
 
-            .Controls("tbxMedVnCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.tensionRamaNegativa) / 1000, "#0.00")
+            .Controls("tbxMedVnCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.tensionRamaNegativa) / 1000, "#0.00")
 
-            .Controls("tbxMedIpCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.corrienteRamaPositiva) / 1000, "#0.00")
+            .Controls("tbxMedIpCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.corrienteRamaPositiva) / 1000, "#0.00")
 
-            .Controls("tbxMedInCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.corrienteRamaNegativa) / 1000, "#0.00")
+            .Controls("tbxMedInCh" & CStr(c)).Text = Format(CDbl(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.corrienteRamaNegativa) / 1000, "#0.00")
 
             chkActivo = CType(.Controls("cbxMedClipPCh" & CStr(c)), CheckBox)
             ' The box is checked when the raw value is 0, not when it is non-zero.
-            chkActivo.Checked = CBool(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.clipRamaPositiva = 0)
+            chkActivo.Checked = stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.clipRamaPositiva = 0
 
             chkActivo = CType(.Controls("cbxMedClipNCh" & CStr(c)), CheckBox)
-            chkActivo.Checked = CBool(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.clipRamaNegativa = 0)
+            chkActivo.Checked = stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.clipRamaNegativa = 0
 
             chkActivo = CType(.Controls("cbxMedDCCh" & CStr(c)), CheckBox)
-            chkActivo.Checked = CBool(stvActiva.equipo.Info.modAmp(tam).Canal(kc).Sense.dc = 0)
+            chkActivo.Checked = stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.dc = 0
         End With
     End Sub
 
@@ -364,31 +364,31 @@ Partial Public Class frmControlSTV
         ' Meters are drawn only while the channel tab is shown.
         If tbcSTV.SelectedTab Is tbcSTVcanales Then
 
-            Dim eqTam As Byte
-            Dim canAux As Byte
+            Dim indModAmp As Byte
+            Dim indCanal As Byte
 
             'obtenemos el tamaño del modulo a gestionar
             If stvCanalActivo <= 2 Then
-                ' stvCanalActivo 1-2 maps to module 0 and 3-4 to module 1. canAux ends as the
+                ' stvCanalActivo 1-2 maps to module 0 and 3-4 to module 1. indCanal ends as the
                 ' 0-based channel within the module.
-                eqTam = 0
-                canAux = stvCanalActivo
+                indModAmp = 0
+                indCanal = stvCanalActivo
             Else
-                eqTam = 1
-                canAux = CByte(stvCanalActivo - 2)
+                indModAmp = 1
+                indCanal = CByte(stvCanalActivo - 2)
             End If
 
-            canAux -= CByte(1)
+            indCanal -= CByte(1)
 
             Dim valAux As Short
             Dim valPxAux As Single
             Dim valLogAux As Single
 
             'para el vúmetro de entrada
-            valAux = CShort(stvActiva.equipo.Info.modAmp(eqTam).Canal(canAux).Sense.vumetroEntradaRMS + 40)
+            valAux = CShort(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.vumetroEntradaRMS + 40)
             ' The reading is offset by 40, so -40 and below draw an empty meter.
             If valAux > 0 Then
-                valLogAux = CSng(Math.Log10(CSng(valAux)))
+                valLogAux = CSng(Math.Log10(valAux))
             Else
                 valLogAux = 0
             End If
@@ -406,10 +406,10 @@ Partial Public Class frmControlSTV
 
 
             'para el vúmetro de salida
-            valAux = CShort(stvActiva.equipo.Info.modAmp(eqTam).Canal(canAux).Sense.tensionRMSdB + 40)
+            valAux = CShort(stvActiva.equipo.Info.modAmp(indModAmp).Canal(indCanal).Sense.tensionRMSdB + 40)
             ' Same scale as the input meter, applied to the output level.
             If valAux > 0 Then
-                valLogAux = CSng(Math.Log10(CSng(valAux)))
+                valLogAux = CSng(Math.Log10(valAux))
             Else
                 valLogAux = 0
             End If
@@ -432,10 +432,8 @@ Partial Public Class frmControlSTV
     Private Function ipCorrecta(ip As String) As Boolean
         'para validar direcciones ip
         Dim dir As System.Net.IPAddress
-        Dim ipBytes() As Byte
         Try
             dir = System.Net.IPAddress.Parse(ip)
-            ipBytes = dir.GetAddressBytes()
             'es una direccion válida
             ipCorrecta = True
         Catch ex As Exception
@@ -477,7 +475,7 @@ Partial Public Class frmControlSTV
         Dim bmpbpp As Integer
         Dim datosRGB()() As Byte
         Dim bytesporlinea As Integer
-        Dim offset() As Byte
+        Dim paleta() As Byte
         Dim inv As Long
         Dim fila As Integer
 
@@ -487,7 +485,7 @@ Partial Public Class frmControlSTV
         Dim l As Byte 'para las filas de cada bloque
 
         Try
-            ReDim offset(3)
+            ReDim paleta(3)
 
             ReDim cabecera.bmptipo(1)
             ReDim cabecera.bmptamfich(3)
@@ -530,45 +528,45 @@ Partial Public Class frmControlSTV
 
             ' The four bytes right after the 40-byte DIB header are the first palette entry. inv
             ' is zero only when all four are zero, and in that case every output byte is inverted.
-            fich.Read(offset, 0, 4)
+            fich.Read(paleta, 0, 4)
 
             ' Multi-byte fields are little-endian: byte 0 is least significant and each following
-            ' byte is weighted by one more factor of STV_ER_G_C1. The palette entry's last byte is
+            ' byte is weighted by one more factor of 256. The palette entry's last byte is
             ' taken as Long, since 255 * 256 ^ 3 does not fit an Integer.
-            inv = CInt(offset(0)) + CInt(offset(1)) * STV_ER_G_C1 + CInt(offset(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
-                  + CLng(offset(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
+            inv = CInt(paleta(0)) + CInt(paleta(1)) * 256 + CInt(paleta(2)) * 256 * 256 _
+                  + CLng(paleta(3)) * 256 * 256 * 256
 
-            bmpancho = CInt(cabeceraDIB.bmpancho(0)) + CInt(cabeceraDIB.bmpancho(1)) * STV_ER_G_C1 _
-                       + CInt(cabeceraDIB.bmpancho(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
-                       + CInt(cabeceraDIB.bmpancho(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
-            bmpalto = CInt(cabeceraDIB.bmpalto(0)) + CInt(cabeceraDIB.bmpalto(1)) * STV_ER_G_C1 _
-                      + CInt(cabeceraDIB.bmpalto(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
-                      + CInt(cabeceraDIB.bmpalto(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1
+            bmpancho = CInt(cabeceraDIB.bmpancho(0)) + CInt(cabeceraDIB.bmpancho(1)) * 256 _
+                       + CInt(cabeceraDIB.bmpancho(2)) * 256 * 256 _
+                       + CInt(cabeceraDIB.bmpancho(3)) * 256 * 256 * 256
+            bmpalto = CInt(cabeceraDIB.bmpalto(0)) + CInt(cabeceraDIB.bmpalto(1)) * 256 _
+                      + CInt(cabeceraDIB.bmpalto(2)) * 256 * 256 _
+                      + CInt(cabeceraDIB.bmpalto(3)) * 256 * 256 * 256
 
-            bmpbpp = CInt(cabeceraDIB.bmpbpp(0)) + CInt(cabeceraDIB.bmpbpp(1)) * STV_ER_G_C1
+            bmpbpp = CInt(cabeceraDIB.bmpbpp(0)) + CInt(cabeceraDIB.bmpbpp(1)) * 256
 
             ' Only these dimensions are accepted, because the output loops cover exactly 64 rows
             ' of 16 bytes.
-            If (bmpancho <> 128) Or (bmpalto <> 64) Then
+            If (bmpancho <> C_BMP_ANCHO) Or (bmpalto <> C_BMP_ALTO) Then
                 'dimensiones incorrectas
                 fich.Close()
-                Return 2 'dimensiones maladas
+                Return E_BMP_TAM 'dimensiones maladas
             End If
 
-            If (bmpbpp > 1) Then
+            If (bmpbpp > C_BMP_BPP) Then
                 'colores incorrectos
                 fich.Close()
-                Return 3 'más de 1 bpp
+                Return E_BMP_BPP 'más de 1 bpp
             End If
 
             ' BMP rows are padded to a multiple of 4 bytes. For a width of 128 this gives
             ' Ceiling(128 / 32) * 4 = 16 bytes, with no padding.
             bytesporlinea = CInt(Math.Ceiling(CDbl(bmpancho) / 32) * 4)
-            ' Pixel data starts at the offset stored in the file header, not directly after the
+            ' Pixel data starts at the paleta stored in the file header, not directly after the
             ' palette.
-            fich.Position = CLng(CInt(cabecera.bmpini(0)) + CInt(cabecera.bmpini(1)) * STV_ER_G_C1 _
-                             + CInt(cabecera.bmpini(2)) * STV_ER_G_C1 * STV_ER_G_C1 _
-                             + CInt(cabecera.bmpini(3)) * STV_ER_G_C1 * STV_ER_G_C1 * STV_ER_G_C1)
+            fich.Position = CLng(CInt(cabecera.bmpini(0)) + CInt(cabecera.bmpini(1)) * 256 _
+                             + CInt(cabecera.bmpini(2)) * 256 * 256 _
+                             + CInt(cabecera.bmpini(3)) * 256 * 256 * 256)
 
             ReDim datosRGB(bmpalto - 1)
             ' BMP stores the bottom row first, so filling from index 63 downwards leaves
@@ -601,13 +599,13 @@ Partial Public Class frmControlSTV
                 Next
             Next
 
-            Return 0
+            Return E_BMP_OK
             'exito
         Catch ex As Exception
             ' fich stays Nothing when the file cannot be opened, so it is only closed if it was
             ' created.
             If Not (fich Is Nothing) Then fich.Close()
-            Return 4 'ya con esto nos vale
+            Return E_BMP_NO 'ya con esto nos vale
         End Try
 
     End Function
@@ -629,7 +627,7 @@ Partial Public Class frmControlSTV
     End Sub
 
 
-    Private Sub SaveFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles sfdListaIPs.FileOk
+    Private Sub sfdListaIPs_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles sfdListaIPs.FileOk
 
         Dim fich As IO.FileStream
         Dim sal As IO.StreamWriter
@@ -665,7 +663,7 @@ Partial Public Class frmControlSTV
 
     End Sub
 
-    Private Sub OpenFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ofdListaIPs.FileOk
+    Private Sub ofdListaIPs_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ofdListaIPs.FileOk
 
         ' An exception stops the loop, so entries after it are not added; it is reported.
         Try
@@ -677,7 +675,7 @@ Partial Public Class frmControlSTV
 
             fich = New IO.StreamReader(ofd.FileName)
             cadena = fich.ReadToEnd()
-            vec = cadena.Split(CChar("|"))
+            vec = cadena.Split("|"c)
 
             fich.Close()
 

@@ -118,12 +118,12 @@ Public Class EquiposTests
                                    AnadeEquipo(frm, "127.0.11.21")
                                    AnadeEquipo(frm, "127.0.11.22")
                                    frm.sfdListaIPs.FileName = fichero
-                                   Invoca(frm, "SaveFileDialog1_FileOk", frm.sfdListaIPs, New CancelEventArgs())
+                                   Invoca(frm, "sfdListaIPs_FileOk", frm.sfdListaIPs, New CancelEventArgs())
                                    Assert.Equal("127.0.11.21|127.0.11.22|", File.ReadAllText(fichero))
 
                                    frm.MenuEquipoEliminarTodos.PerformClick()
                                    frm.ofdListaIPs.FileName = fichero
-                                   Invoca(frm, "OpenFileDialog1_FileOk", frm.ofdListaIPs, New CancelEventArgs())
+                                   Invoca(frm, "ofdListaIPs_FileOk", frm.ofdListaIPs, New CancelEventArgs())
                                    Assert.Equal({"127.0.11.21", "127.0.11.22"}, IPs(frm))
                                End Sub)
         Finally
