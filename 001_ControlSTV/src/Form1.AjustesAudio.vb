@@ -33,11 +33,11 @@ Partial Public Class Form1
     Private Sub tmrConectado_Tick(sender As System.Object, e As System.EventArgs) Handles tmrConectado.Tick
         ' Static keeps the blink phase across ticks, so the colour alternates once per tick and
         ' one full blink takes two tick intervals.
-        Static Color As Boolean = False
+        Static parpadeo As Boolean = False
         Try
             If etapa.Asinc_Connect = True And etapa.Sinc_Connect = True Then
-                Color = Not Color
-                If Color = True Then
+                parpadeo = Not parpadeo
+                If parpadeo = True Then
                     lblLink.BackColor = System.Drawing.Color.OrangeRed
                 Else
                     lblLink.BackColor = System.Drawing.Color.DarkSeaGreen

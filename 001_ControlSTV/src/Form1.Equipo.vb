@@ -185,10 +185,8 @@ Partial Public Class Form1
         chkErrVP2.Checked = CBool(etapa.Info.Errores(4) And 8)
 
 
-        Dim myvar As UInt32
-        ' The key is shown as an unsigned 32-bit number.
-        myvar = CUInt(etapa.Info.Clave)
-        lblclave.Text = myvar
+        ' The key is shown as an unsigned number.
+        lblclave.Text = etapa.Info.Clave
 
         lblTemp.Text = etapa.Info.modAmp(index_modAmp).Canal(canalseleccionado).Temp.temp
         lblTempAmbiente.Text = etapa.Info.modAmp(index_modAmp).tempAmb
@@ -453,7 +451,7 @@ Partial Public Class Form1
         etapa = New STV
         ' Connect returns 1 on success. Any other value shows the error, and the new etapa object
         ' is kept anyway.
-        If etapa.Connect(txtIP.Text) <> 1 Then
+        If etapa.Connect(txtIP.Text) <> STV.STV_ERR_OK Then
             MsgBox("Connection Error", MsgBoxStyle.Critical)
         End If
 

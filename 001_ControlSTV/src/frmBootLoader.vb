@@ -227,13 +227,13 @@ Partial Public Class frmBootLoader
     ''' that marks a device handled by ActualizacionEquiposBlanco. "2.5" and "1.2.x" are rejected.
     ''' </summary>
     Private Function validaFormatoVersionEquipo(ByVal ver As String)
-        Dim lista_veriones() As String
+        Dim lista_versiones() As String
         Dim k As Int16
-        lista_veriones = Split(ver, ".")
-        If lista_veriones.Length = 3 Then
+        lista_versiones = Split(ver, ".")
+        If lista_versiones.Length = 3 Then
             k = 0
             Do While (k <= 2)
-                If Not IsNumeric(lista_veriones(k)) Then
+                If Not IsNumeric(lista_versiones(k)) Then
                     Exit Do
                 End If
                 k = k + 1
@@ -422,11 +422,11 @@ Partial Public Class frmBootLoader
     ''' </summary>
     Private Function hacerPing(ByVal ip As String) As Boolean
         Dim aPing As New Ping
-        Dim Direction As IPAddress
+        Dim direccion As IPAddress
         Dim Result As PingReply
 
-        Direction = IPAddress.Parse(ip)
-        Result = aPing.Send(Direction)
+        direccion = IPAddress.Parse(ip)
+        Result = aPing.Send(direccion)
         aPing.Dispose()
         If Result.Status = IPStatus.Success Then
             hacerPing = True
@@ -519,13 +519,13 @@ Partial Public Class frmBootLoader
     ''' "1.12.0", a file at v12 or higher goes ahead; a lower one asks the user, once for each
     ''' device thread.
     ''' </summary>
-    Private Function compruebaVersion(ByVal indiceDataGrip As Integer, ByVal index As Integer) As Boolean
+    Private Function compruebaVersion(ByVal indiceFila As Integer, ByVal index As Integer) As Boolean
         Dim VerActuLetras() As String
         Dim VerActu As Integer
         Dim versionArchivo As Integer
 
         compruebaVersion = False
-        VerActuLetras = Split(dbEquipos.Rows(indiceDataGrip).Cells(CNST_DBGRIP_VER).Value, ".")
+        VerActuLetras = Split(dbEquipos.Rows(indiceFila).Cells(CNST_DBGRIP_VER).Value, ".")
         versionArchivo = buscaVersionArchivo(index)
         If versionArchivo >= VerActuLetras(1) Then
             compruebaVersion = True

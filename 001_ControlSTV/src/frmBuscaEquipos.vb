@@ -81,10 +81,10 @@ Public Class frmBuscaEquipos
 
         Dim miWebClient As New WebClient
 
-        Dim direcionInicioVector() As String
-        Dim ipInicio As String
-        Dim rangoInicio As Integer
+        Dim octetos() As String
+        Dim prefijoIp As String
         Dim rangoFin As Integer
+        Dim rangoInicio As Integer
         Dim incremento As Integer
         Dim ipDestino As String
         Dim miLector As System.IO.StreamReader = Nothing
@@ -93,19 +93,19 @@ Public Class frmBuscaEquipos
             ' The first three octets and the upper bound come from the end address, and the lower
             ' bound comes from the start address. txtIpFin_LostFocus clears the end address unless
             ' its first three octets match the start address.
-            direcionInicioVector = Split(txtIpFin.Text.Trim(), ".")
-            ipInicio = direcionInicioVector(0) + "." + direcionInicioVector(1) + "." + direcionInicioVector(2) + "."
-            rangoInicio = direcionInicioVector(3)
+            octetos = Split(txtIpFin.Text.Trim(), ".")
+            prefijoIp = octetos(0) + "." + octetos(1) + "." + octetos(2) + "."
+            rangoFin = octetos(3)
 
-            direcionInicioVector = Split(txtIpInicio.Text.Trim(), ".")
-            rangoFin = direcionInicioVector(3)
+            octetos = Split(txtIpInicio.Text.Trim(), ".")
+            rangoInicio = octetos(3)
 
-            For incremento = rangoFin To rangoInicio
-                ipDestino = ipInicio + incremento.ToString
+            For incremento = rangoInicio To rangoFin
+                ipDestino = prefijoIp + incremento.ToString
                 'intentamos hacer un ping.
                 If hacerPing(ipDestino, 1) Then
                     'si hay respuesta intentamos ver si la version responde. 
-                    If objSTV.Connect(ipDestino) = 1 Then
+                    If objSTV.Connect(ipDestino) = STV_DLL.STV.STV_ERR_OK Then
                         ' The timer is armed before waiting. Its Elapsed handler sets finEspera
                         ' after 500 ms, which ends the wait below.
                         enableTimerSincronizacionDll(True)

@@ -35,7 +35,7 @@ Public Class frmCambiaZFCB
         tbxValorZFCB.Text = nActual
 
     End Sub
-    Private Sub btnAceptarZF_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptarZFCB.Click
+    Private Sub btnAceptarZFCB_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptarZFCB.Click
         nuevoValorZFCB = tbxValorZFCB.Text
         ' Setting DialogResult closes the modal dialog.
         DialogResult = System.Windows.Forms.DialogResult.OK
@@ -44,12 +44,12 @@ Public Class frmCambiaZFCB
     ''' <summary>
     ''' This runs on every activation, so typing always replaces the current value.
     ''' </summary>
-    Private Sub frmCambiaZonaFuente_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmCambiaZFCB_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         tbxValorZFCB.SelectAll()
         tbxValorZFCB.Focus()
     End Sub
 
-    Private Sub frmCambiaZonaFuente_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCambiaZFCB_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

@@ -6,17 +6,17 @@ Public Class frmLogo
     Public todos As Boolean
     Public logook As Boolean
     ''' <summary>
-    ''' Filled by procesaFicheroLogo and sized for a 32*32 logo, which is 1024 bytes.
+    ''' Filled by procesaFicheroLogo and sized for the 128x64 one-bit logo, which is 1024 bytes.
     ''' </summary>
     Public byteslogo(1023) As Byte   '1024 = 32*32
 
-    Dim rm As New ResourceManager("ControlSTV.Textos", GetType(frmSensadoFuente).Assembly)
+    Dim rm As New ResourceManager("ControlSTV.Textos", GetType(frmLogo).Assembly)
 
     Private Sub frmLogo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         logook = False
     End Sub
 
-    Private Sub btnGenBuscarLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarLogo.Click
+    Private Sub btnBuscarLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarLogo.Click
         ofdLogo.Multiselect = False
         ofdLogo.FileName = ""
         ofdLogo.DefaultExt = "bmp"
@@ -24,7 +24,7 @@ Public Class frmLogo
         ofdLogo.ShowDialog()
     End Sub
 
-    Private Sub OpenFileDialogLogo_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ofdLogo.FileOk
+    Private Sub ofdLogo_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ofdLogo.FileOk
         Dim cld As OpenFileDialog
         Dim retorno As Byte
         Try
@@ -35,7 +35,7 @@ Public Class frmLogo
             retorno = frmControlSTV.procesaFicheroLogo(tbxRutaLogo.Text, byteslogo)
             ' Releases the previous image before it is replaced.
             pbxLogo.Image.Dispose()
-            If (tbxRutaLogo.Text <> "") And (retorno = 0) Then
+            If (tbxRutaLogo.Text <> "") And (retorno = frmControlSTV.E_BMP_OK) Then
                 pbxLogo.Image = New Bitmap(tbxRutaLogo.Text)
                 logook = True
             Else

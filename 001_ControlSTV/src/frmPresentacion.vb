@@ -5,10 +5,10 @@ Public Class frmPresentacion
     Private Sub frmPresentacion_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Dim aNombre As AssemblyName
-        Dim dptoEnt As Assembly
+        Dim ensamblado As Assembly
 
-        dptoEnt = Assembly.GetEntryAssembly()
-        aNombre = dptoEnt.GetName
+        ensamblado = Assembly.GetEntryAssembly()
+        aNombre = ensamblado.GetName
         Dim v As System.Version = aNombre.Version
 
         ' Shows the version of the running executable, e.g. 1.2.0.0.

@@ -4,7 +4,7 @@ Partial Public Class frmSensadoFuente
 
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSensadoFuente_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any failing COM call is skipped silently, so if the office suite cannot start, the form
         ' still opens with no documents in OO_Documents.
         On Error Resume Next
@@ -27,23 +27,23 @@ Partial Public Class frmSensadoFuente
             OO_Props(1).Value = eq.ip
 
             Dim oDoc = OO_Desktop.loadComponentFromURL("private:factory/scalc", "_blank", 0, OO_Props)
-            Dim oHojaste
-            Dim oHojasin = oDoc.getSheets().getByIndex(0)
+            Dim oHojas
+            Dim oHoja = oDoc.getSheets().getByIndex(0)
             oDoc.getCurrentController().getFrame().getContainerWindow().setVisible(True)
             oDoc.getCurrentController().getFrame().getComponentWindow().setVisible(True)
             ' Removes the active sheet each pass until only one sheet is left, which is then
             ' renamed. A document that did not open is skipped: under Resume Next a failing
             ' condition would enter the loop again and again.
             Do While oDoc IsNot Nothing AndAlso oDoc.getSheets().getCount() > 1
-                oHojasin = oDoc.getCurrentController().getActiveSheet
-                oHojaste = oDoc.getSheets()
-                Dim HojaName As String = oHojasin.getName
-                oHojaste.removeByName(HojaName)
+                oHoja = oDoc.getCurrentController().getActiveSheet
+                oHojas = oDoc.getSheets()
+                Dim HojaName As String = oHoja.getName
+                oHojas.removeByName(HojaName)
             Loop
 
-            oHojasin = oDoc.getCurrentController().getActiveSheet
+            oHoja = oDoc.getCurrentController().getActiveSheet
 
-            oHojasin.setName("Análisis")
+            oHoja.setName("Análisis")
 
             ' Documents are keyed by IP, and the same key is used to find them when headers are
             ' written.
@@ -57,13 +57,13 @@ Partial Public Class frmSensadoFuente
         Dim Activado As Boolean = False
         ' Static keeps this across clicks, so result sheets from an earlier run are deleted only
         ' from the second activation on.
-        Static frmSensadoFuente_Activado As Boolean = True
-        Dim lineas As Integer = 1
+        Static primeraActivacion As Boolean = True
+        Dim pasadas As Integer = 1
         ' The run state is read from the label text, so it must match the localized "Inactivo"
         ' string exactly.
         If lblEstado.Text = rm.GetString("Inactivo", System.Globalization.CultureInfo.CurrentCulture) Then
             Me.disponibilidadResultados(False)
-            If Not frmSensadoFuente_Activado Then
+            If Not primeraActivacion Then
 
                 For Each doc In OO_Documents
                     Dim hojas = doc.getSheets()
@@ -87,7 +87,7 @@ Partial Public Class frmSensadoFuente
 
                 Next
             Else
-                frmSensadoFuente_Activado = False
+                primeraActivacion = False
             End If
             Linea = 3
 
@@ -103,10 +103,10 @@ Partial Public Class frmSensadoFuente
                 Application.DoEvents()
             Next
 
-            ' Polls for up to 9 one-second passes. A connected unit sets lineas to 10, and the
+            ' Polls for up to 9 one-second passes. A connected unit sets pasadas to 10, and the
             ' increment below makes it 11, so the loop ends after that pass. Units earlier in that
             ' pass that were not connected are not checked again.
-            Do While lineas < 10
+            Do While pasadas < 10
                 Thread.Sleep(1000)
 
                 For Each eq As frmControlSTV.sEquipo In equipos
@@ -130,14 +130,14 @@ Partial Public Class frmSensadoFuente
                     Dim idx As Integer = eq.ip.Split(".")(3)
                     If eq.equipo.Asinc_Connect And eq.equipo.Sinc_Connect Then
                         STV_Conectados(idx) = True
-                        lineas = 10
+                        pasadas = 10
                         eq.equipo.set_Sensado_Fuente(True)
                         Activado = True
                         Application.DoEvents()
                     End If
 
                 Next
-                lineas += 1
+                pasadas += 1
 
             Loop
 

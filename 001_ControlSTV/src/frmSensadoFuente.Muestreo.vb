@@ -12,16 +12,16 @@ Partial Public Class frmSensadoFuente
         End If
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmSensadoFuente_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Recording is stopped before the documents are closed.
         If Not lblEstado.Text = rm.GetString("Inactivo") Then
             Finalizar()
         End If
-        For Each Hoja In OO_Documents
+        For Each oDoc In OO_Documents
             ' A document that fails to close is skipped so the remaining ones are still closed.
             Try
-                Hoja.close(True)
-                Hoja = Nothing
+                oDoc.close(True)
+                oDoc = Nothing
             Catch ex As Exception
             End Try
 
@@ -84,15 +84,13 @@ Partial Public Class frmSensadoFuente
     Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
         On Error Resume Next
 
-        Static EnEjecucion As Boolean = True
-
-        Dim ipAddress As Integer
+        Dim octeto As Integer
         Dim STV, STV2, STV3 As frmControlSTV.sEquipo
         For Each STV In equipos
-            ipAddress = STV.ip.Split(".")(3)
+            octeto = STV.ip.Split(".")(3)
             ' Every device is marked disconnected first, so the recording tick skips all of them
             ' while the reset and both waits run.
-            STV_Conectados(ipAddress) = False
+            STV_Conectados(octeto) = False
             Application.DoEvents()
         Next
 
@@ -100,11 +98,11 @@ Partial Public Class frmSensadoFuente
         Threading.Thread.Sleep(3000)
 
         For Each STV2 In equipos
-            ipAddress = STV2.ip.Split(".")(3)
+            octeto = STV2.ip.Split(".")(3)
             ' Only a device reporting both connections is marked connected again and reset; the
             ' others stay excluded from recording.
             If STV2.equipo.Asinc_Connect And STV2.equipo.Sinc_Connect Then
-                STV_Conectados(ipAddress) = True
+                STV_Conectados(octeto) = True
                 STV2.equipo.set_Software_Reset()
                 Application.DoEvents()
             End If
@@ -114,12 +112,12 @@ Partial Public Class frmSensadoFuente
         Threading.Thread.Sleep(10000)
 
         For Each STV3 In equipos
-            ipAddress = STV3.ip.Split(".")(3)
+            octeto = STV3.ip.Split(".")(3)
             ' Only the devices reset above are checked, and a failing one is reported by its last
             ' octet.
-            If STV_Conectados(ipAddress) Then
+            If STV_Conectados(octeto) Then
                 Application.DoEvents()
-                If Not STV3.equipo.Asinc_Connect Or Not STV3.equipo.Sinc_Connect Then MsgBox("192.168.0." & ipAddress & "No Connect")
+                If Not STV3.equipo.Asinc_Connect Or Not STV3.equipo.Sinc_Connect Then MsgBox("192.168.0." & octeto & "No Connect")
             End If
         Next
 

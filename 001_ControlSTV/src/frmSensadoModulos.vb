@@ -30,7 +30,7 @@ Public Class frmSensadoModulos
     ''' The type serves only to locate the assembly holding ControlSTV.Textos. All sheet and chart
     ''' names come from it in the current culture, and every lookup must resolve to the same string.
     ''' </summary>
-    Private rm As New System.Resources.ResourceManager("ControlSTV.Textos", GetType(frmSensadoFuente).Assembly)
+    Private rm As New System.Resources.ResourceManager("ControlSTV.Textos", GetType(frmSensadoModulos).Assembly)
 
 #End Region
 
@@ -51,7 +51,7 @@ Public Class frmSensadoModulos
         stv_modulos = nmods
     End Sub
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmSensadoModulos_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The timers stop first so no tick touches the document or STV after they are released
         ' below.
         Me.tmrConexion.Stop()
@@ -75,7 +75,7 @@ Public Class frmSensadoModulos
         STV = Nothing
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSensadoModulos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim args(1) As Object
 
         ' Module 2 is selectable only when nmods is at least 2. tmrPregunta_Tick reads modAmp(1)
@@ -187,7 +187,7 @@ Public Class frmSensadoModulos
             ' ModVoltC2, ModCurrC1, ModCurrC2, Analysis. This object is fetched before the
             ' inserts, but every range below reads its Sheet index afterwards, so the ranges get
             ' Analysis at its shifted position.
-            Dim ParamChart2 As Object = OO_Document.getSheets.getByName(rm.GetString("Analysis", System.Globalization.CultureInfo.CurrentCulture))
+            Dim hojaAnalisis As Object = OO_Document.getSheets.getByName(rm.GetString("Analysis", System.Globalization.CultureInfo.CurrentCulture))
             '------------------Hoja de calculo para voltimetro Current 2--------------------
             OO_Document.getSheets.insertNewByName(rm.GetString("ModCurrC2", System.Globalization.CultureInfo.CurrentCulture), 0)
             '---------------Hoja de calculo para voltimetro Current 1 -------------------------------------------------------------------
@@ -217,7 +217,7 @@ Public Class frmSensadoModulos
             Dim CellRangeAddress21(4) As Object
             CellRangeAddress21(0) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress21(0)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 0
                 .EndColumn = 0
                 .StartRow = 0
@@ -228,7 +228,7 @@ Public Class frmSensadoModulos
             '--------------------------------------
             CellRangeAddress21(1) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress21(1)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 3
                 .EndColumn = 3
                 .StartRow = 0
@@ -237,7 +237,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress21(2) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress21(2)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 6
                 .EndColumn = 6
                 .StartRow = 0
@@ -246,7 +246,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress21(3) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress21(3)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 9
                 .EndColumn = 12
                 .StartRow = 0
@@ -255,7 +255,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress21(4) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress21(4)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 26
                 .EndColumn = 26
                 .StartRow = 0
@@ -290,7 +290,7 @@ Public Class frmSensadoModulos
             Dim CellRangeAddress23(4) As Object
             CellRangeAddress23(0) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress23(0)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 13
                 .EndColumn = 13
                 .StartRow = 0
@@ -299,7 +299,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress23(1) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress23(1)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 16
                 .EndColumn = 16
                 .StartRow = 0
@@ -308,7 +308,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress23(2) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress23(2)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 19
                 .EndColumn = 19
                 .StartRow = 0
@@ -317,7 +317,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress23(3) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress23(3)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 22
                 .EndColumn = 25
                 .StartRow = 0
@@ -326,7 +326,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress23(4) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress23(4)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 27
                 .EndColumn = 27
                 .StartRow = 0
@@ -355,7 +355,7 @@ Public Class frmSensadoModulos
             Dim CellRangeAddress25(2) As Object
             CellRangeAddress25(0) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress25(0)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 1
                 .EndColumn = 1
                 .StartRow = 0
@@ -364,7 +364,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress25(1) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress25(1)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 4
                 .EndColumn = 4
                 .StartRow = 0
@@ -373,7 +373,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress25(2) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress25(2)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 7
                 .EndColumn = 7
                 .StartRow = 0
@@ -402,7 +402,7 @@ Public Class frmSensadoModulos
             Dim CellRangeAddress27(2) As Object
             CellRangeAddress27(0) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress27(0)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 14
                 .EndColumn = 14
                 .StartRow = 0
@@ -411,7 +411,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress27(1) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress27(1)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 17
                 .EndColumn = 17
                 .StartRow = 0
@@ -420,7 +420,7 @@ Public Class frmSensadoModulos
 
             CellRangeAddress27(2) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress27(2)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 20
                 .EndColumn = 20
                 .StartRow = 0
@@ -449,7 +449,7 @@ Public Class frmSensadoModulos
             Dim CellRangeAddress29(0) As Object
             CellRangeAddress29(0) = OO_ServiceManager.Bridge_getStruct("com.sun.star.table.CellRangeAddress")
             With CellRangeAddress29(0)
-                .Sheet = ParamChart2.getRangeAddress.Sheet
+                .Sheet = hojaAnalisis.getRangeAddress.Sheet
                 .StartColumn = 0
                 .EndColumn = 27
                 .StartRow = 0
@@ -492,7 +492,7 @@ Public Class frmSensadoModulos
             btParar.Enabled = True
             btIniciar.Enabled = False
 
-            ' The first start reuses the sheet prepared in Form1_Load. Later starts drop the
+            ' The first start reuses the sheet prepared in frmSensadoModulos_Load. Later starts drop the
             ' previous run's result sheets and its data, so anything unsaved is lost. hasByName
             ' skips sheets the user already deleted.
             If Not nuevo Then
@@ -574,7 +574,7 @@ Public Class frmSensadoModulos
     End Sub
 
     Private Sub tmrPregunta_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPregunta.Tick
-        Static temporizador As Boolean = False
+        Static enEjecucion As Boolean = False
         ' Starting at 255 means the first tick records a row unless NewSense is 255 at that
         ' moment. Being Static, it keeps its value across stops and starts of recording on this
         ' form.
@@ -584,8 +584,8 @@ Public Class frmSensadoModulos
             ' Reentry guard. If a call into Calc lets another tick run before this one finishes,
             ' that tick leaves at once. The flag is cleared on every exit path, including the
             ' early return and the Catch.
-            If temporizador Then Exit Sub
-            temporizador = True
+            If enEjecucion Then Exit Sub
+            enEjecucion = True
 
             ' In each two-element array, index 0 is channel C1 (columns A to M) and index 1 is C2
             ' (columns N to Z).
@@ -624,7 +624,7 @@ Public Class frmSensadoModulos
             ' ticks with no new reading add nothing. The comparison is equality only, so a counter
             ' wrapping from 255 to 0 still counts as a change.
             If STV.Info.modAmp(mod_index).NewSense = anterior Then
-                temporizador = False
+                enEjecucion = False
                 Exit Sub
             End If
             anterior = STV.Info.modAmp(mod_index).NewSense
@@ -713,9 +713,9 @@ Public Class frmSensadoModulos
             ' range end from it.
             Linea += 1
 
-            temporizador = False
+            enEjecucion = False
         Catch ex As Exception
-            temporizador = False
+            enEjecucion = False
             'seguramente Calc se ha cerrado a pesar de que tiene datos, Solicitada Parada
             ' muy infrecuente
             Me.tmrPregunta.Enabled = False

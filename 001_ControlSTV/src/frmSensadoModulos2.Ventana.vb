@@ -18,7 +18,7 @@ Partial Public Class frmSensadoModulos2
 
     End Sub
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmSensadoModulos2_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Both timers stop before STV is released, so no tick runs after it is set to Nothing.
         tmrConexion.Stop()
         tmrPregunta.Stop()
@@ -37,7 +37,7 @@ Partial Public Class frmSensadoModulos2
         STV = Nothing
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSensadoModulos2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim Propiedades(1) As Object
 
@@ -69,19 +69,18 @@ Partial Public Class frmSensadoModulos2
         ' Each pass deletes whichever sheet is active, and the controller then activates another,
         ' so the loop ends with exactly one sheet left to rename.
         While OO_Document.getSheets().getCount() > 1
-            Dim indexOO_Hojas As Object
-            Dim objOO_Hojas As Object
+            Dim hojas As Object
+            Dim hojaActiva As Object
 
-            objOO_Hojas = OO_Document.getCurrentController().getActiveSheet()
-            indexOO_Hojas = OO_Document.getSheets()
-            Dim sSheetName As String = objOO_Hojas.getName()
-            indexOO_Hojas.removeByName(sSheetName)
+            hojaActiva = OO_Document.getCurrentController().getActiveSheet()
+            hojas = OO_Document.getSheets()
+            Dim sSheetName As String = hojaActiva.getName()
+            hojas.removeByName(sSheetName)
         End While
 
         Dim oSheet = OO_Document.getCurrentController().getActiveSheet()
 
-        Dim NewName As String = "Análisis"
-        oSheet.setName(NewName)
+        oSheet.setName("Análisis")
 
 
     End Sub
@@ -90,15 +89,14 @@ Partial Public Class frmSensadoModulos2
 
         ' Static locals keep their values between ticks, so the blink phase carries over from one
         ' tick to the next.
-        Static ciclo_Sin_Sinc As Boolean = False
-        Static StvFlagRS232 As Boolean = False
+        Static parpadeo As Boolean = False
 
         Try
             ' The label blinks only while both the asynchronous and synchronous links are up: the
             ' flag flips on every tick, alternating the bright colour with DarkSeaGreen.
             If STV.Asinc_Connect And STV.Sinc_Connect Then
-                StvFlagRS232 = Not StvFlagRS232
-                If StvFlagRS232 Then
+                parpadeo = Not parpadeo
+                If parpadeo Then
                     ' A running tmrPregunta counts as an active recording and turns the bright
                     ' phase into a red "REC".
                     If tmrPregunta.Enabled Then

@@ -515,7 +515,7 @@ Public Class DialogosTests
                                 CierraDialogo()
                                 ConContestador(AddressOf ventana.btnBuscarLogo.PerformClick)
                                 ventana.ofdLogo.FileName = archivo
-                                Invoca(ventana, "OpenFileDialogLogo_FileOk", ventana.ofdLogo, New CancelEventArgs())
+                                Invoca(ventana, "ofdLogo_FileOk", ventana.ofdLogo, New CancelEventArgs())
                                 Assert.True(ventana.logook)
                                 ventana.rbtLogoTodos.Checked = True
                                 ventana.btnCargarLogo.PerformClick()
