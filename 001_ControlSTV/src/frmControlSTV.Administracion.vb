@@ -324,7 +324,7 @@ Partial Public Class frmControlSTV
                 With CType(equipos(S.Cells(0).Value).equipo, STV_DLL.STV)
                     If .Asinc_Connect And .Sinc_Connect Then
                         If .Info.Hay_Logo Then
-                            If .set_Frontal_Borrar_Logo() <> 1 Then
+                            If .set_Frontal_Borrar_Logo() <> STV_DLL.STV.STV_ERR_OK Then
                                 msgError = msgError + S.Cells(0).Value + vbCrLf
                             End If
                         End If
@@ -359,7 +359,7 @@ Partial Public Class frmControlSTV
                 With CType(equipos(S.Cells(0).Value).equipo, STV_DLL.STV)
                     If .Asinc_Connect And .Sinc_Connect Then
                         If .Info.Hay_Logo Then
-                            If .set_Frontal_Borrar_Logo() <> 1 Then
+                            If .set_Frontal_Borrar_Logo() <> STV_DLL.STV.STV_ERR_OK Then
                                 msgError = msgError + S.Cells(0).Value + vbCrLf
                             End If
                         End If
@@ -392,7 +392,7 @@ Partial Public Class frmControlSTV
                     If cargaLogo.todos Then
                         For Each S As DataGridViewRow In dgvEquipos.Rows
                             With CType(equipos(S.Cells(0).Value).equipo, STV_DLL.STV)
-                                If .set_Frontal_Logo(cargaLogo.byteslogo) <> 1 Then
+                                If .set_Frontal_Logo(cargaLogo.byteslogo) <> STV_DLL.STV.STV_ERR_OK Then
                                     msgError = msgError + S.Cells(0).Value + vbCrLf
                                 End If
                             End With
@@ -401,7 +401,7 @@ Partial Public Class frmControlSTV
                         If dgvEquipos.SelectedRows.Count > 0 Then
                             For Each S As DataGridViewRow In dgvEquipos.SelectedRows
                                 With CType(equipos(S.Cells(0).Value).equipo, STV_DLL.STV)
-                                    If .set_Frontal_Logo(cargaLogo.byteslogo) <> 1 Then
+                                    If .set_Frontal_Logo(cargaLogo.byteslogo) <> STV_DLL.STV.STV_ERR_OK Then
                                         msgError = msgError + S.Cells(0).Value + vbCrLf
                                     End If
                                 End With

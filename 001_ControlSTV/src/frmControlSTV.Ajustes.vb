@@ -170,7 +170,7 @@ Partial Public Class frmControlSTV
         ' The erase is requested only when Info.Hay_Logo reports a logo. A return of 1 counts as
         ' success; any other value is reported as an error.
         If stvActiva.equipo.Info.Hay_Logo Then
-            If stvActiva.equipo.set_Frontal_Borrar_Logo() = 1 Then
+            If stvActiva.equipo.set_Frontal_Borrar_Logo() = STV_DLL.STV.STV_ERR_OK Then
                 MsgBox(rm.GetString("CustomLogoOk", CultureInfo.CurrentCulture), MsgBoxStyle.Information, "Control STV")
             Else
                 MsgBox(rm.GetString("CustomLogoError", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, "Control STV")

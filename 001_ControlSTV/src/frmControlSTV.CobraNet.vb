@@ -130,38 +130,38 @@ Partial Public Class frmControlSTV
             If tipo = 0 Then       ' ZONA
                 ' A return value of 2 means the name was rejected as too long. Other values show
                 ' no message.
-                If stvActiva.equipo.set_CobraNet_Nombre_Zona(CByte(btn.Tag), valorNuevo) = 2 Then
+                If stvActiva.equipo.set_CobraNet_Nombre_Zona(CByte(btn.Tag), valorNuevo) = STV_DLL.STV.STV_ERR_PARAM Then
                     MsgBox(rm.GetString("ZoneNameTooLong", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                 End If
             ElseIf tipo = 1 Then   ' FUENTE
-                If stvActiva.equipo.set_CobraNet_Nombre_Fuente(CByte(btn.Tag), valorNuevo) = 2 Then
+                If stvActiva.equipo.set_CobraNet_Nombre_Fuente(CByte(btn.Tag), valorNuevo) = STV_DLL.STV.STV_ERR_PARAM Then
                     MsgBox(rm.GetString("SourceNameTooLong", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                 End If
             ElseIf tipo = 2 Then   ' CANAL
                 'Como lo de prioNet es diferente, llamo a una de estas funciones o a la otra...
                 If Prio Then
                     ' The priority setting takes no channel index, only (bundle, channel).
-                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorString2), CByte(valorNuevo)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorString2), CByte(valorNuevo)) = STV_DLL.STV.STV_ERR_PARAM Then
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 Else
                     ' set_CobraNet takes (index, bundle as UShort, channel as Byte). Here the new
                     ' channel comes from the dialog and the bundle from its text box. For example,
                     ' channel 3 with bundle box "250" calls set_CobraNet(Tag, 250, 3).
-                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorString2), CByte(valorNuevo)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorString2), CByte(valorNuevo)) = STV_DLL.STV.STV_ERR_PARAM Then
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 End If
             ElseIf tipo = 3 Then   ' BAND
                 'Como lo de prioNet es diferente, llamo a una de estas funciones o a la otra...
                 If Prio Then
-                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorNuevo), CByte(valorString2)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_Amp_CobraNet_Prio(CUShort(valorNuevo), CByte(valorString2)) = STV_DLL.STV.STV_ERR_PARAM Then
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 Else
                     ' Same argument order as the channel case, but here the dialog supplies the
                     ' bundle and the text box supplies the channel.
-                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorNuevo), CByte(valorString2)) = 2 Then   '1 Ok, 2 Error
+                    If stvActiva.equipo.set_CobraNet(CByte(btn.Tag), CUShort(valorNuevo), CByte(valorString2)) = STV_DLL.STV.STV_ERR_PARAM Then
                         MsgBox(rm.GetString("InvalidValue", CultureInfo.CurrentCulture), MsgBoxStyle.Exclamation, rm.GetString("MsgBoxError", CultureInfo.CurrentCulture))
                     End If
                 End If
